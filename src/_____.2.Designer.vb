@@ -1,0 +1,53 @@
+Partial Class Настр
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Обнов_настр_кн As Button
+    Friend WithEvents Сохр_настр_кн As Button
+    Friend WithEvents Focuss As Label
+    Private WithEvents Свернуть_кн As Button
+    Private WithEvents Закрыть_кн As Button
+    Friend WithEvents TT As ToolTip
+    Friend WithEvents Опрогр_кн As Button
+    Friend WithEvents TOP_icon As PictureBox
+    Friend WithEvents age_TT As PictureBox
+    Friend WithEvents age_BB As PictureBox
+    Friend WithEvents age_RR As PictureBox
+    Friend WithEvents age_LL As PictureBox
+    Friend WithEvents Top_lbl As Label
+    Friend WithEvents Label3 As Label
+    Friend WithEvents Выбрать_папку_хранения_спектаклей_кн As Button
+    Friend WithEvents Папка_хранения_спектаклей_тб As TextBox
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents В_сАмом_углу_тчк As RadioButton
+    Friend WithEvents НЕ_в_сАмом_углу_тчк As RadioButton
+    Friend WithEvents Цв_метки_звука_кн As Button
+    Friend WithEvents Цв_44_кн As Button
+    Friend WithEvents Цв_33_кн As Button
+    Friend WithEvents Осн_цвет_кн As Button
+    Friend WithEvents Цв_22_кн As Button
+    Friend WithEvents Label4 As Label
+    Friend WithEvents Цвет_фона_текстовых_полей_кн As Button
+    Friend WithEvents Label5 As Label
+    Friend WithEvents TXT_поля_по_размеру_окна_V As CheckBox
+    Friend WithEvents GroupBox2 As GroupBox
+    Friend WithEvents Сохранять_в_рез_папку_тчк As RadioButton
+    Friend WithEvents Удалять_безвозвратно_тчк As RadioButton
+    Friend WithEvents СT_н_т As Timer
+    Friend WithEvents ТCТ_ic_сс As Timer
+    Friend WithEvents SD As Timer
+    Friend WithEvents Горяч_клавиши_GrBox As GroupBox
+    Friend WithEvents Старт_стоп_V As CheckBox
+    Friend WithEvents Постеп_уменьш_гр_V As CheckBox
+    Friend WithEvents Постеп_увелич_гр_V As CheckBox
+    Friend WithEvents Старт_старт_V As CheckBox
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Пауза_V As CheckBox
+    Friend WithEvents Осн_окну_за_пределы_экрана_V As CheckBox
+    Friend WithEvents Карт_панели_за_пределы_экрана_V As CheckBox
+    Friend WithEvents Поле_карт_красным_НЕ_помечать_PB As PictureBox
+    Friend WithEvents Поле_карт_красным_помечать_PB As PictureBox
+    Friend WithEvents Красным_помечать_тчк As RadioButton
+    Friend WithEvents Красным_НЕ_помечать_тчк As RadioButton
+    Friend WithEvents GroupBox4 As GroupBox
+    Friend WithEvents ПП_ехе_аудио_ред_2_тб As TextBox
+End Class

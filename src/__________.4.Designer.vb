@@ -1,0 +1,55 @@
+Partial Class Свва_юнита
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Надпись_видим_часть_lbl As Label
+    Friend WithEvents Закрыть_кн As Button
+    Friend WithEvents age_TT As PictureBox
+    Friend WithEvents age_BB As PictureBox
+    Friend WithEvents age_RR As PictureBox
+    Friend WithEvents age_LL As PictureBox
+    Friend WithEvents ПП_звук_тб As TextBox
+    Friend WithEvents ПРИМЕНИТЬ_кн As Button
+    Friend WithEvents TT As ToolTip
+    Friend WithEvents Label3 As Label
+    Friend WithEvents КЛЮЧ_слово_тб As TextBox
+    Friend WithEvents Дв_громк As TrackBar
+    Friend WithEvents Громк_00 As Label
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Focuss As Label
+    Friend WithEvents Label6 As Label
+    Friend WithEvents ПП_карт_тб As TextBox
+    Friend WithEvents PB As PictureBox
+    Friend WithEvents Дв_балнс As TrackBar
+    Friend WithEvents Балнс_00 As Label
+    Friend WithEvents Label8 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Надпись_тб As TextBox
+    Friend WithEvents out_нисп As ComboBox
+    Friend WithEvents inn_lbl As Label
+    Friend WithEvents inn_нисп As ComboBox
+    Friend WithEvents out_lbl As Label
+    Friend WithEvents TOP_icon As PictureBox
+    Friend WithEvents Top_lbl As Label
+    Friend WithEvents ПРИМЕНИТЬ_и_закрыть_кн As Button
+    Friend WithEvents НЕ_в_сАмом_углу_кн As Button
+    Friend WithEvents В_сАмом_углу_кн As Button
+    Friend WithEvents RTB_привязки_тб As TextBox
+    Friend WithEvents ТХТ_поле_прив_lbl As Label
+    Friend WithEvents Отвязать_кн As Button
+    Friend WithEvents Дублир_текста_кн_тб As TextBox
+    Friend WithEvents Надпись_НЕвидим_часть_lbl As Label
+    Friend WithEvents ЗВ_устрва_табл As DataGridView
+    Friend WithEvents Обновить_список_ЗВ_устрв_кн As Button
+    Friend WithEvents назв_ЗВ_устрва_lbl As Label
+    Friend WithEvents ID_ЗВ_устрва_lbl As Label
+    Friend WithEvents nnnn_ЗВ_устрва_lbl As Label
+    Friend WithEvents idid_ЗВ_устрва_lbl As Label
+    Friend WithEvents Карт_панели_RR_кн As Button
+    Friend WithEvents Карт_панели_LL_кн As Button
+    Friend WithEvents Карт_панели_отлепить_кн As Button
+    Friend WithEvents nn_II As DataGridViewTextBoxColumn
+    Friend WithEvents ID_II As DataGridViewTextBoxColumn
+    Friend WithEvents Полн_назв_II As DataGridViewTextBoxColumn
+    Friend WithEvents Кртк_назв_II As DataGridViewTextBoxColumn
+End Class
