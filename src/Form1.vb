@@ -13,22 +13,10 @@ Partial Public Class ФормА
 
 #Region "ОБЩИЕ ПЕРЕМЕННЫЕ"
 
-    ''' <summary>
-    ''' Win32 EM_LINESCROLL: wParam is the horizontal scroll in characters, lParam the number of
-    ''' lines to scroll, counted from the current scroll position.
-    ''' </summary>
-    Private Const EM_LINESCROLL As Integer = 182
-
     Public Идёт_загрузка_спектакля_из_шаблона As Boolean 'чтобы в этот момент не запускать ПРОВЕРИТЬ СУЩЕСТВОВАНИЕ ЗВУКОВЫХ ФАЙЛОВ И КАРТИНОК
     Public Активная_ЗВ_form As Form 'текущая активная ЗВ форма
     Public Активная_TXT_form As Form 'текущая активная ТХТ форма
     Public Ред_TXT_можно As Boolean
-
-    <DllImport("user32.dll", EntryPoint:="HideCaret")>
-    Private Shared Function HideCaret(hWnd As IntPtr) As Boolean
-    End Function
-
-    Private Declare Ansi Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
     Friend WithEvents Все_БП_ЗВ_панели_наверх_кн As Button
     Friend WithEvents На_весь_экран_кн As Button

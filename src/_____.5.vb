@@ -39,7 +39,7 @@ Partial Public Class ФормА
 
 #Region "Перетаскивание-мышкой-вправо-влево-ЗВ-РАЗВЁРТКИ"
 
-    Dim Ред_можно As Boolean = True
+    Public Ред_можно As Boolean = True
     Dim isDragging_гр As Boolean = False
 
 
@@ -712,7 +712,7 @@ repeat:
     '||||||| ----- ФАЙЛЫ_ПАПКИ -----
 #Region "Файлы, папки,"
 
-    Dim Врем_папка As String = ""
+    Public Врем_папка As String = ""
 
 #End Region
 

@@ -8,8 +8,7 @@ Partial Public Class ЗВ_form
     Inherits System.Windows.Forms.Form
 
     Private waveOut As NAudio.Wave.WaveOutEvent
-    Public Назв_кн, Надпись, Поле_прив, Привяз, ППкарт, ППзвук, Громк, Баланс,
-        inn, out, Звустр As String
+    Public Назв_кн As String
     Private Нажата_кн_out As Boolean 'Для новой процедуры выключения плеера
 
     Friend WithEvents Норма_громк_lbl As Label

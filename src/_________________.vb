@@ -48,7 +48,6 @@ Partial Public Class ЗВ_form
     ''' </summary>
     Dim Moving As Boolean = False, MouseDownX, MouseDownY As Integer
 
-    Private Const EM_GETCHARFORMAT As Integer = 1088
     Private Const EM_FINDTEXT As Integer = 65
 
     Private isDragging_ЗВ As Boolean = False
@@ -79,7 +78,7 @@ Partial Public Class ЗВ_form
 
 
     ' Положение ролика, у конкретного звукового устройства
-    Dim LL As Integer = 0, RR As Integer = 0
+    Dim LL As Integer = 0
 
     Private Шаг As Single
 

@@ -6,7 +6,6 @@ Imports NAudio.Wave
 Partial Public Class ЗВ_form
     Inherits System.Windows.Forms.Form
 
-    Private Property inn_кн As System.Windows.Forms.Button
 
     'Объявление глобальных переменных режимов нужное для присвоения ролика к нужному плееру-режиму 
 
