@@ -656,6 +656,14 @@ Partial Public Class ФормА
         ТCТ_is_10.Interval = Набранные_секунды
         ТCТ_is_10_т()
     End Sub
+    Private Sub ТCТ_is_10_т()
+        If ППД() Then
+            ТCТ_is_10.Stop()
+            Exit Sub
+        End If
+
+        Форвайтон.Разлив()
+    End Sub
 
 #End Region
 

@@ -277,6 +277,13 @@ Partial Public Class ФормА
 
         Форвайтон.Разлив()
     End Sub
+    ''' <summary>
+    ''' Проверка лицензии: True только для зарегистрированной копии (ключ совпал с этим компьютером).
+    ''' </summary>
+    Private Function ППД() As Boolean
+        Форвайтон.Проф_в_НТФР()
+        Return Форвайтон.РЕ = "++++"
+    End Function
     Private Sub TOP_icon_MouseHover(sender As Object, e As EventArgs) Handles TOP_icon.MouseHover
         Me.Text = Replace(Application.ProductName, "_", " ") &
             "  " & Application.ProductVersion

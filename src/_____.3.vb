@@ -419,4 +419,13 @@ Partial Public Class Настр
     End Sub 'Выбор путей аудре_2
 #End Region
 
+    ''' <summary>
+    ''' Красит фон текстовых полей всех текстовых панелей цветом, выбранным кнопкой Цвет_фона_текстовых_полей_кн.
+    ''' </summary>
+    Public Sub Цвет_фона_остальных_кнопок_и_всех_текстовых_полей()
+        For Each TXT_ As TXT_form In ФормА.PANELL.Controls.OfType(Of TXT_form)
+            TXT_.Сцена_RTB.BackColor = Цвет_фона_текстовых_полей_кн.BackColor
+        Next
+    End Sub
+
 End Class

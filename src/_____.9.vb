@@ -220,6 +220,33 @@ Partial Public Class ФормА
         Task.Factory.StartNew(AddressOf дорисовка)
     End Sub
 
+    ''' <summary>
+    ''' Runs on a pool thread: draws the wave on each panel button that has none yet, then reports
+    ''' on the centre board through BeginInvoke.
+    ''' </summary>
+    Public Sub дорисовка()
+        For Each ЗВ_форма In Получить_список_всех_ЗВ_form()
+            Отрисовать_ЗВ_волну_на_кнопке_КН(ЗВ_форма.ППзвук, ЗВ_форма.КН, False)
+        Next
+        If Me.IsHandleCreated Then Me.BeginInvoke(New Action(AddressOf ВЫВЕСТИ_Tablo_CENTR_В_ФОНОВЫЙ_ПОТОК))
+    End Sub
+
+    ''' <summary>
+    ''' Итог прорисовки волн на центральном табло (в потоке формы, после фоновой прорисовки).
+    ''' </summary>
+    Public Sub ВЫВЕСТИ_Tablo_CENTR_В_ФОНОВЫЙ_ПОТОК()
+        Dim Без_волны As Integer = Получить_список_всех_ЗВ_form().Where(Function(З) З.КН.Image Is Nothing AndAlso File.Exists(З.ППзвук)).Count
+        If Без_волны = 0 Then
+            В_Tablo_CENTR("    " & vbCr & "Все звуковые волны существующих ЗВ файлов на кнопках прорисованы.", "Зелен")
+            Панелей_lbl.ForeColor = Color.WhiteSmoke
+        Else
+            В_Tablo_CENTR("    " & vbCr & Без_волны.ToString & "  звуковых волн НЕ прорисовано.", "Нейтр")
+            Панелей_lbl.ForeColor = Color.OrangeRed
+        End If
+        Me.Cursor = Cursors.Default
+        Tablo_CENTR_lbl.Cursor = Cursors.Hand
+    End Sub
+
     Public Sub Отрисовать_все()
         В_Tablo_CENTR("Прорисовка волн на кнопках всех звуковых панелей", "Нейтр")
         Tablo_CENTR_lbl.Update()

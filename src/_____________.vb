@@ -1,6 +1,7 @@
 Option Compare Text
 
 Public Class Рамка_захвата
+    Private Const vbText As CompareMethod = CompareMethod.Text ' способ сравнения для Replace
     Private Declare Function SetCursorPos Lib "user32.dll" (ByVal x As Integer, ByVal y As Integer) As Boolean
     Public BarX As Object
     Public BarY As Object

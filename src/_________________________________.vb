@@ -225,7 +225,7 @@ Partial Public Class Свва_юнита
         ' An empty path is filled with the show's picture folder, and the folder is created if it
         ' is missing.
         If CType(box, TextBox).Text = "" Then ' Если не назначено, то пусть делает саме - только для картинок
-            fpath_ = ФормА.Настр.Папка_хранения_спектаклей_тб.Text & "\" & ФормА.Спектакль_lbl.Text & "\мКАРТ спектакля\"
+            fpath_ = Настр.Папка_хранения_спектаклей_тб.Text & "\" & ФормА.Спектакль_lbl.Text & "\мКАРТ спектакля\"
             CType(box, TextBox).Text = fpath_
             If Not IO.Directory.Exists(fpath_) Then
                 Try
@@ -269,7 +269,7 @@ Partial Public Class Свва_юнита
         Dim fpath_ As String
         ' Same steps as for pictures, but with the show's sound folder.
         If CType(box, TextBox).Text = "" Then ' Если не назначено, то пусть делает сама
-            fpath_ = ФормА.Настр.Папка_хранения_спектаклей_тб.Text & "\" & ФормА.Спектакль_lbl.Text & "\ЗВУКИ спектакля\"
+            fpath_ = Настр.Папка_хранения_спектаклей_тб.Text & "\" & ФормА.Спектакль_lbl.Text & "\ЗВУКИ спектакля\"
             CType(box, TextBox).Text = fpath_
             If Not IO.Directory.Exists(fpath_) Then
                 Try

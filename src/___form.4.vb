@@ -1,7 +1,6 @@
 Option Compare Text
 
 Imports Microsoft.VisualBasic.FileIO
-Imports System.IO.File
 Imports NAudio
 Imports NAudio.Wave
 
@@ -286,7 +285,7 @@ Partial Public Class ЗВ_form
     ''' </summary>
     Private Function Показать_форму_Выбора_привязки(TXT_форма_Name As String, Выделенная_фраза As String, ППкарт As String) As String
         Using Выбор_привязки As New Выбор_привязки_к_фразе
-            If Exists(ППкарт) Then
+            If IO.File.Exists(ППкарт) Then
                 Using img As Drawing.Image = Drawing.Image.FromFile(ППкарт)
                     Выбор_привязки.Картинка_перемещаемой_ЗВпанели_PB.BackgroundImage = New Bitmap(img)
                     If Выбор_привязки.Картинка_перемещаемой_ЗВпанели_PB.BackgroundImage.Width > PB.Width _

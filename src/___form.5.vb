@@ -12,6 +12,7 @@ Partial Public Class ЗВ_form
     Public Бел_маркер_fraction As Double  ' дробные значения положений обоих маркеров от 0 до 1 (занимает маркер относительно полной длительности трека
     Private device As Object
     Private След_ролик_запущен_был As Boolean
+    Private Const Tablo_Flag_Lemon As String = "Lemon" ' цвет сообщения для ФормА.В_Tablo
 
     Private Sub Прослушка_кн_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Прослушка_кн.Click
         ФормА.HideTABLOs()
