@@ -1,7 +1,75 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
-''' Общее для тестов: временная папка и WAV файл, который тест пишет сам.
+''' Общее для тестов: поток окон программы (со своим циклом сообщений), ответы на MessageBox,
+''' временные папки и WAV файлы, которые тесты пишут сами.
 ''' </summary>
 Module Помощь
+
+    Private Якорь As Control
+    ''' <summary>Ответы на следующие окна MessageBox/MsgBox; без ответа окно закрывается как No/OK.</summary>
+    Public Ответы As New Queue(Of DialogResult)
+    ''' <summary>Тексты всех окон сообщений, закрытых помощником.</summary>
+    Public Сообщения As New List(Of String)
+
+    Private Sub Запустить_поток_окон()
+        If Якорь IsNot Nothing Then Exit Sub
+        Dim Готово As New ManualResetEvent(False)
+        Dim Поток As New Thread(Sub()
+                                    Якорь = New Control()
+                                    Якорь.CreateControl()
+                                    Dim Т As New Timer With {.Interval = 100}
+                                    AddHandler Т.Tick, AddressOf Закрыть_окна_сообщений
+                                    Т.Start()
+                                    Готово.Set()
+                                    Application.Run()
+                                End Sub)
+        Поток.SetApartmentState(ApartmentState.STA)
+        Поток.IsBackground = True
+        Поток.Start()
+        Готово.WaitOne()
+    End Sub
+
+    Private Sub Закрыть_окна_сообщений(sender As Object, e As EventArgs)
+        For Each Окно As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not Окно.GetType().Name.Contains("MessageBox") Then Continue For
+            Dim Текст = String.Join(" ", Окно.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                     Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(Окно))))
+            Сообщения.Add(Текст)
+            Окно.DialogResult = If(Ответы.Count > 0, Ответы.Dequeue(), DialogResult.No)
+        Next
+    End Sub
+
+    Sub НаUI(Действие As Action)
+        Запустить_поток_окон()
+        Dim Ошибка As Exception = Nothing
+        Якорь.Invoke(Sub()
+                         Try
+                             Действие()
+                         Catch ex As Exception
+                             Ошибка = ex
+                         End Try
+                     End Sub)
+        If Ошибка IsNot Nothing Then Throw New Exception(Ошибка.Message, Ошибка)
+    End Sub
+
+    Function НаUI(Of T)(Функция As Func(Of T)) As T
+        Dim Итог As T
+        НаUI(Sub() Итог = Функция())
+        Return Итог
+    End Function
+
+    ''' <summary>Ждёт, пока условие (проверяемое в потоке окон) не станет истинным.</summary>
+    Function Ждать(Условие As Func(Of Boolean), Optional Мс As Integer = 10000) As Boolean
+        Dim Конец = Date.Now.AddMilliseconds(Мс)
+        Do
+            If НаUI(Условие) Then Return True
+            Thread.Sleep(50)
+        Loop While Date.Now < Конец
+        Return False
+    End Function
 
     Function Врем_папка() As String
         Dim Папка = Path.Combine(Path.GetTempPath(), "jalbevia_" & Guid.NewGuid().ToString("N"))
@@ -9,12 +77,11 @@ Module Помощь
         Return Папка
     End Function
 
-    ''' <summary>Пишет WAV (16 бит, моно) заданной длительности: синус 440 Гц.</summary>
+    ''' <summary>Пишет WAV (16 бит, моно): синус 440 Гц заданной длительности.</summary>
     Function Записать_WAV(Файл As String, Секунд As Double, Optional Частота As Integer = 8000) As String
-        Dim Формат As New NAudio.Wave.WaveFormat(Частота, 16, 1)
-        Using Писатель As New NAudio.Wave.WaveFileWriter(Файл, Формат)
-            Dim Отсчётов As Integer = CInt(Секунд * Частота)
-            For i = 0 To Отсчётов - 1
+        Directory.CreateDirectory(Path.GetDirectoryName(Файл))
+        Using Писатель As New NAudio.Wave.WaveFileWriter(Файл, New NAudio.Wave.WaveFormat(Частота, 16, 1))
+            For i = 0 To CInt(Секунд * Частота) - 1
                 Писатель.WriteSample(CSng(0.5 * Math.Sin(2 * Math.PI * 440 * i / Частота)))
             Next
         End Using
