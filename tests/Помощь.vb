@@ -1,6 +1,6 @@
 Imports System.Threading
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: CollectionBehavior(CollectionBehavior.CollectionPerAssembly)>
 
 ''' <summary>
 ''' Общее для тестов: поток окон программы (со своим циклом сообщений), ответы на MessageBox,
@@ -20,7 +20,7 @@ Module Помощь
         Dim Поток As New Thread(Sub()
                                     Якорь = New Control()
                                     Якорь.CreateControl()
-                                    Dim Т As New Timer With {.Interval = 100}
+                                    Dim Т As New Windows.Forms.Timer With {.Interval = 100}
                                     AddHandler Т.Tick, AddressOf Закрыть_окна_сообщений
                                     Т.Start()
                                     Готово.Set()
@@ -88,4 +88,23 @@ Module Помощь
         Return Файл
     End Function
 
+End Module
+
+''' <summary>Окна программы по умолчанию (My.Forms), как их зовёт сама программа.</summary>
+Module Формы
+    ReadOnly Property ФормА As ФормА
+        Get
+            Return Jalbevia.My.MyProject.Forms.ФормА
+        End Get
+    End Property
+    ReadOnly Property Настр As Настр
+        Get
+            Return Jalbevia.My.MyProject.Forms.Настр
+        End Get
+    End Property
+    ReadOnly Property Свва_юнита As Свва_юнита
+        Get
+            Return Jalbevia.My.MyProject.Forms.Свва_юнита
+        End Get
+    End Property
 End Module
