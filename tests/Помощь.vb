@@ -90,7 +90,7 @@ Module Помощь
 
 End Module
 
-''' <summary>Окна программы по умолчанию (My.Forms), как их зовёт сама программа.</summary>
+''' <summary>Окна программы по умолчанию (My.Forms, в потоке окон), как их зовёт сама программа.</summary>
 Module Формы
     ReadOnly Property ФормА As ФормА
         Get
@@ -105,6 +105,56 @@ Module Формы
     ReadOnly Property Свва_юнита As Свва_юнита
         Get
             Return Jalbevia.My.MyProject.Forms.Свва_юнита
+        End Get
+    End Property
+    ReadOnly Property About As About
+        Get
+            Return Jalbevia.My.MyProject.Forms.About
+        End Get
+    End Property
+    ReadOnly Property Registr_Frm As Registr_Frm
+        Get
+            Return Jalbevia.My.MyProject.Forms.Registr_Frm
+        End Get
+    End Property
+    ReadOnly Property Preload As Preload
+        Get
+            Return Jalbevia.My.MyProject.Forms.Preload
+        End Get
+    End Property
+    ReadOnly Property Выбор_звук As Выбор_звук
+        Get
+            Return Jalbevia.My.MyProject.Forms.Выбор_звук
+        End Get
+    End Property
+    ReadOnly Property Выбор_карт As Выбор_карт
+        Get
+            Return Jalbevia.My.MyProject.Forms.Выбор_карт
+        End Get
+    End Property
+    ReadOnly Property Рамка_захвата As Рамка_захвата
+        Get
+            Return Jalbevia.My.MyProject.Forms.Рамка_захвата
+        End Get
+    End Property
+    ReadOnly Property Выбор_привязки_к_фразе As Выбор_привязки_к_фразе
+        Get
+            Return Jalbevia.My.MyProject.Forms.Выбор_привязки_к_фразе
+        End Get
+    End Property
+    ReadOnly Property Папка_врем_хранения_ЗВ_файла As Папка_врем_хранения_ЗВ_файла
+        Get
+            Return Jalbevia.My.MyProject.Forms.Папка_врем_хранения_ЗВ_файла
+        End Get
+    End Property
+    ReadOnly Property Шрифты As Шрифты
+        Get
+            Return Jalbevia.My.MyProject.Forms.Шрифты
+        End Get
+    End Property
+    ReadOnly Property Input_boxx As Input_boxx
+        Get
+            Return Jalbevia.My.MyProject.Forms.Input_boxx
         End Get
     End Property
 End Module
