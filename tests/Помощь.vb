@@ -13,6 +13,8 @@ Module Помощь
     Public Ответы As New Queue(Of DialogResult)
     ''' <summary>Тексты всех окон сообщений, закрытых помощником.</summary>
     Public Сообщения As New List(Of String)
+    ''' <summary>Ввод для следующих окон InputBox; Nothing или пустая очередь: Cancel.</summary>
+    Public Вводы As New Queue(Of String)
 
     Private Sub Запустить_поток_окон()
         If Якорь IsNot Nothing Then Exit Sub
@@ -34,6 +36,12 @@ Module Помощь
 
     Private Sub Закрыть_окна_сообщений(sender As Object, e As EventArgs)
         For Each Окно As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Окно.GetType() Is GetType(Form) AndAlso Окно.Modal Then ' InputBox
+                Dim Ввод = If(Вводы.Count > 0, Вводы.Dequeue(), Nothing)
+                If Ввод IsNot Nothing Then Окно.Controls.OfType(Of TextBox).First().Text = Ввод
+                Окно.DialogResult = If(Ввод Is Nothing, DialogResult.Cancel, DialogResult.OK)
+                Continue For
+            End If
             If Not Окно.GetType().Name.Contains("MessageBox") Then Continue For
             Dim Текст = String.Join(" ", Окно.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
                                      Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) CStr(f.GetValue(Окно))))
