@@ -766,12 +766,12 @@ Public Class TXT_form
         If СПЕКТАКЛЬ.StartsWith("РЕЗЕРВ_") Then СПЕКТАКЛЬ = Replace(СПЕКТАКЛЬ, "РЕЗЕРВ_", "")
         СПЕКТАКЛЬ = Trim(СПЕКТАКЛЬ)
 
-        ' The old file is looked up under the panel's Name, and the new file is named after the
-        ' new scene title. With Index "2" the folder is "…\Сцены 2\".
+        ' The old file is looked up under the old scene title, the name it was saved under, and
+        ' the new file is named after the new scene title. With Index "2" the folder is "…\Сцены 2\".
         If Not Index = "" Then
-            Путь_к_файлу_ТХТпанели_RTF = Настр.Папка_хранения_спектаклей_тб.Text & "\" & СПЕКТАКЛЬ & "\Сцены " & Index & "\" & Me.Name & ".rtf"
+            Путь_к_файлу_ТХТпанели_RTF = Настр.Папка_хранения_спектаклей_тб.Text & "\" & СПЕКТАКЛЬ & "\Сцены " & Index & "\" & Прежнее_назв_сцены & ".rtf"
         Else
-            Путь_к_файлу_ТХТпанели_RTF = Настр.Папка_хранения_спектаклей_тб.Text & "\" & СПЕКТАКЛЬ & "\Сцены\" & Me.Name & ".rtf"
+            Путь_к_файлу_ТХТпанели_RTF = Настр.Папка_хранения_спектаклей_тб.Text & "\" & СПЕКТАКЛЬ & "\Сцены\" & Прежнее_назв_сцены & ".rtf"
         End If
         Путь_к_файлу_ТХТпанели_RTF = Replace(Путь_к_файлу_ТХТпанели_RTF, "\\", "\") : Путь_к_файлу_ТХТпанели_RTF = Trim(Путь_к_файлу_ТХТпанели_RTF)
 
