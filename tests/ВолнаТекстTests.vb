@@ -1,0 +1,343 @@
+Imports System.Drawing
+Imports System.Globalization
+Imports System.Reflection
+
+''' <summary>
+''' Волна и маркеры, текстовые панели и кнопки сцен (задачи 28–36).
+''' Спектакль каждый тест пишет и грузит сам (как после диалога открытия файла) в папке хранения.
+''' </summary>
+Public Class ВолнаТекстTests
+    Implements IDisposable
+
+    ''' <summary>
+    ''' После теста спектакль очищается: живая TXT панель (её Owner — ФормА) при выходе из процесса роняет
+    ''' финализатор формы под Mono.
+    ''' </summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        НаUI(Sub()
+                 Вызвать(ФормА, "Очистить_спектакль")
+                 Убрать_закрытые()
+             End Sub)
+    End Sub
+
+    ''' <summary>Закрытый метод программы (обработчик, загрузка после диалога).</summary>
+    Private Shared Function Вызвать(obj As Object, Имя As String, ParamArray args As Object()) As Object
+        Return obj.GetType().GetMethod(Имя, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
+    End Function
+
+    ''' <summary>Настоящее событие элемента (OnMouseClick, OnMouseWheel ...).</summary>
+    Private Shared Sub Событие(Элемент As Control, Имя As String, e As EventArgs)
+        GetType(Control).GetMethod(Имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Элемент, {e})
+    End Sub
+
+    ''' <summary>Пишет спектакль «Имя» (записи кнопок) и загружает его; возвращает папку спектакля.</summary>
+    Private Shared Function Загрузить(Имя As String, ParamArray Записи As String()) As String
+        Программа.Запустить()
+        Dim Папка = Path.Combine(Хранилище, Имя)
+        Directory.CreateDirectory(Папка)
+        Dim ini = Path.Combine(Папка, Имя & ".ini")
+        File.WriteAllLines(ini, {"••••   Настройки кнопок    ••••"}.Concat(Записи).Concat({"•••• Конец настроек кнопок ••••"}))
+        НаUI(Sub()
+                 ' Волны на кнопках загрузка рисует двумя фоновыми задачами сразу (гонка, см. отчёт): здесь без них
+                 Dim Волны = Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked
+                 Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = False
+                 Вызвать(ФормА, "Загр_спект_по_конкретному_INI", ini)
+                 Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = Волны
+                 Настр.Папка_хранения_спектаклей_тб.Text = Хранилище
+                 Убрать_закрытые()
+             End Sub)
+        Return Папка
+    End Function
+
+    ''' <summary>
+    ''' Под Mono закрытая форма с Owner (TXT панель) остаётся в Controls родителя (в .NET Dispose её оттуда
+    ''' убирает): убрать их, как это сделал бы .NET.
+    ''' </summary>
+    Private Shared Sub Убрать_закрытые()
+        For Each Ф In ФормА.PANELL.Controls.OfType(Of Form)().Where(Function(f) f.IsDisposed).ToList()
+            ФормА.PANELL.Controls.Remove(Ф)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Действие, после которого волна перерисовывается фоновой задачей (Load_wave_form). Поток окон
+    ''' держится, пока задача не сменит waveBmp и не зальёт картинку: иначе он рисует картинку, которую
+    ''' задача в это время освобождает, и Mono падает (см. отчёт).
+    ''' </summary>
+    Private Shared Function Перерисовка(Действие As Action) As Boolean
+        Return НаUI(Function()
+                        Dim Было = ФормА.waveBmp, С = Date.Now
+                        Действие()
+                        Do Until ФормА.waveBmp IsNot Было OrElse (Date.Now - С).TotalSeconds > 5
+                            Threading.Thread.Sleep(10)
+                        Loop
+                        Threading.Thread.Sleep(100)
+                        Return ФормА.waveBmp IsNot Было
+                    End Function)
+    End Function
+
+    ''' <summary>Спектакль с одной ЗВ панелью «ЗВ 01» на звуке a.wav; панель активна, волна нарисована.</summary>
+    Private Shared Function Панель_со_звуком(Имя As String) As ЗВ_form
+        Программа.Запустить()
+        Записать_WAV(Path.Combine(Хранилище, Имя, "ЗВУКИ спектакля", "a.wav"), 2)
+        Загрузить(Имя, "Назв=ЗВ 01", "Tag=Звук••••a.wav•50•0•2•6", "TT=24", "LL=104", "••••••••••••••••")
+        Dim П = НаUI(Function() ФормА.PANELL.Controls.OfType(Of ЗВ_form).Single())
+        Assert.True(Перерисовка(Sub() П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
+        Return П
+    End Function
+
+    ''' <summary>
+    ''' Под Mono форма при смене родителя (Controls.Add) получает Load ещё раз, в .NET — только первый раз.
+    ''' У уже загруженной панели повторный Load (ЗВ_form_загрузить) снимается, как было бы в .NET.
+    ''' </summary>
+    Private Shared Sub Без_повторной_Load(П As ЗВ_form)
+        Dim Обработчик = [Delegate].CreateDelegate(GetType(EventHandler), П, GetType(ЗВ_form).GetMethod("ЗВ_form_Load", BindingFlags.NonPublic Or BindingFlags.Instance))
+        НаUI(Sub() GetType(Form).GetEvent("Load").RemoveEventHandler(П, Обработчик))
+    End Sub
+
+    ''' <summary>Сцена, как её сохранил бы WordPad: RTF, буквы кроме латиницы — \uN?.</summary>
+    Private Shared Sub Записать_RTF(Файл As String, Текст As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(Файл))
+        File.WriteAllText(Файл, "{\rtf1\ansi\deff0{\fonttbl{\f0 Arial;}}\f0\fs24\uc1 " &
+            String.Concat(Текст.Select(Function(c) If(c = vbLf, "\par ", If(AscW(c) < 128, c.ToString(), "\u" & AscW(c) & "?")))) & "\par }")
+    End Sub
+
+    ''' <summary>Добавляет TXT панель кнопкой (правка текста включается) и пишет в неё текст.</summary>
+    Private Shared Function TXT_панель(Optional Текст As String = Nothing) As TXT_form
+        Dim Были = НаUI(Function() ФормА.PANELL.Controls.OfType(Of TXT_form).ToList())
+        НаUI(Sub() ФормА.Добавить_TXT_form_кн.PerformClick())
+        Dim Т = НаUI(Function() ФормА.PANELL.Controls.OfType(Of TXT_form).Except(Были).Single())
+        If Текст IsNot Nothing Then НаUI(Sub() Т.Сцена_RTB.Text = Текст)
+        Return Т
+    End Function
+
+    ''' <summary>Модальное окно программы (не MessageBox): нажать его кнопку, когда оно откроется (и Когда() истинно).</summary>
+    Friend Shared Sub Нажать_в_окне(Of T As Form)(Кнопка As Func(Of T, Button), Optional Когда As Func(Of Boolean) = Nothing)
+        НаUI(Sub()
+                 Dim Т As New Timer With {.Interval = 100}
+                 AddHandler Т.Tick, Sub()
+                                        Dim Окно = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                        If Окно Is Nothing OrElse (Когда IsNot Nothing AndAlso Not Когда()) Then Exit Sub
+                                        Т.Stop()
+                                        Т.Dispose()
+                                        Кнопка(Окно).PerformClick()
+                                    End Sub
+                 Т.Start()
+             End Sub)
+    End Sub
+
+    Private Shared Function Колесо(Вверх As Boolean) As Boolean
+        Return Перерисовка(Sub() Событие(ФормА.ЗВ_волна_PB, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, If(Вверх, 120, -120))))
+    End Function
+
+    Private Shared Sub Клик_по_волне(Доля As Double)
+        НаUI(Sub() Событие(ФормА.ЗВ_волна_PB, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, CInt(ФормА.waveBmp.Width * Доля), 10, 0)))
+    End Sub
+
+    <Fact>
+    Sub Волна_колесом_приближается_кнопками_возвращается_и_меняет_высоту()
+        Dim П = Панель_со_звуком("Волна")
+        Dim Высота = НаUI(Function() ФормА.ЗВ_волна_PB.Height)
+        Assert.True(Колесо(True))
+        Assert.Equal(0.5, НаUI(Function() ФормА.viewLengthFrac))
+        Assert.True(Колесо(True))
+        Assert.Equal(0.25, НаUI(Function() ФормА.viewLengthFrac))
+        Assert.True(Колесо(False))
+        Assert.Equal(0.5, НаUI(Function() ФормА.viewLengthFrac))
+        Assert.True(Перерисовка(Sub() ФормА.Сузить_до_полн_кн.PerformClick()))
+        Assert.Equal(1.0, НаUI(Function() ФормА.viewLengthFrac))
+        Assert.True(Перерисовка(Sub() ФормА.Высота_волны_плюс_кн.PerformClick()))
+        Assert.Equal(Высота + 20, НаUI(Function() ФормА.ЗВ_волна_PB.Height))
+        Assert.True(Перерисовка(Sub() ФормА.Высота_волны_минус_кн.PerformClick()))
+        Assert.Equal(Высота, НаUI(Function() ФормА.ЗВ_волна_PB.Height))
+        ' Щелчок по счётчику панелей дорисовывает волну на кнопке, где её нет
+        НаUI(Sub() П.КН.Image = Nothing)
+        НаUI(Sub() Вызвать(ФормА, "Панелей_lbl_Click", ФормА.Панелей_lbl, EventArgs.Empty))
+        Assert.NotNull(НаUI(Function() П.КН.Image))
+    End Sub
+
+    <Fact>
+    Sub Маркер_кликом_по_волне_сохраняется_в_папке_Маркеры_и_восстанавливается()
+        Dim П = Панель_со_звуком("Маркеры")
+        Клик_по_волне(0.25)
+        Assert.Equal(0.25, НаUI(Function() П.Зел_маркер_fraction), 2)
+        НаUI(Sub() ФормА.Сохр_маркер_кн.PerformClick())
+        Dim Файл = Path.Combine(Хранилище, "Маркеры", "Маркеры", "ЗВ 01.ini")
+        Assert.StartsWith("ЗВ 01•", File.ReadAllText(Файл))
+        Клик_по_волне(0.75)
+        Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
+        НаUI(Sub() ФормА.Обнов_маркеры_кн.PerformClick())
+        Assert.Equal(0.25, НаUI(Function() П.Зел_маркер_fraction), 2)
+    End Sub
+
+    <Fact>
+    Sub Добавленная_TXT_панель_берёт_RTF_своей_сцены_и_включает_правку_текста()
+        Dim Папка = Загрузить("Текст")
+        Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Быть или не быть")
+        Dim Т = TXT_панель()
+        Assert.Equal("TXT 01", Т.Name)
+        Assert.Equal("TXT 01•Сцена 01", НаUI(Function() CStr(Т.Tag)))
+        Assert.Equal(New Size(480, 360), НаUI(Function() Т.Size))
+        Assert.Contains("Быть или не быть", НаUI(Function() Т.Сцена_RTB.Text))
+        Assert.True(НаUI(Function() ФормА.Ред_TXT_можно))
+        Assert.False(НаUI(Function() Т.Сцена_RTB.ReadOnly))
+        ' Следующая панель получает следующий номер и следующую сцену после найденной в тексте
+        Dim Т2 = TXT_панель()
+        Assert.Equal("TXT 02•Сцена 02", НаUI(Function() CStr(Т2.Tag)))
+    End Sub
+
+    <Fact>
+    Sub Сцена_правленная_вне_программы_перечитывается_из_RTF()
+        Dim Папка = Загрузить("Правка")
+        Dim Т = TXT_панель("Сцена 01" & vbLf & "Старый текст")
+        ' Без карандаша над сценами файл во внешнем редакторе не открывается
+        НаUI(Sub() ФормА.Ред_TXT_кн.PerformClick())
+        Assert.True(НаUI(Function() Т.Сцена_RTB.ReadOnly))
+        НаUI(Sub() Т.Редактировать_файл_RTF_кн.PerformClick())
+        Assert.Contains("карандашик", НаUI(Function() ФормА.Tablo.Text))
+        ' Файл сцены переписан во внешнем редакторе
+        Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Новая реплика")
+        НаUI(Sub() Т.Обновить_TXT_из_RTF_кн.PerformClick())
+        Assert.Contains("Новая реплика", НаUI(Function() Т.Сцена_RTB.Text))
+        Assert.DoesNotContain("Старый текст", НаUI(Function() Т.Сцена_RTB.Text))
+    End Sub
+
+    <Fact>
+    Sub TXT_панель_переименовывается_вместе_с_RTF_скрывается_и_удаляется_оставляя_RTF()
+        Dim Папка = Загрузить("Управление")
+        Dim Старый = Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), Новый = Path.Combine(Папка, "Сцены", "Сцена 05.rtf")
+        Записать_RTF(Старый, "Сцена 01" & vbLf & "Реплика")
+        Dim Т = TXT_панель()
+        Вводы.Enqueue("Сцена 05")
+        НаUI(Sub() Т.Переименовать_TXT_панель_кн.PerformClick())
+        Assert.Equal("Сцена 05", НаUI(Function() Т.Назв_сцены_lbl.Text))
+        Assert.Equal("Сцена 05", НаUI(Function() Split(CStr(Т.Tag), "•")(1)))
+        Assert.True(File.Exists(Новый))
+        Assert.False(File.Exists(Старый))
+        Assert.True(НаUI(Function() ФормА.Controls.ContainsKey("Сцена_05_кннн")))
+        НаUI(Sub() Вызвать(Т, "Скрыть_TXT_панель_кн_Click", Nothing, EventArgs.Empty))
+        Assert.False(НаUI(Function() Т.Visible))
+        Assert.Contains(Т, НаUI(Function() ФормА.PANELL.Controls.OfType(Of TXT_form).ToList()))
+        Ответы.Enqueue(DialogResult.Yes)
+        НаUI(Sub() Вызвать(Т, "Удалить_TXT_form_кн_Click", Nothing, EventArgs.Empty))
+        Assert.True(НаUI(Function() Т.IsDisposed))
+        Assert.True(File.Exists(Новый))
+    End Sub
+
+    <Fact>
+    Sub Выделенный_текст_сцены_форматируется_кнопками()
+        Загрузить("Формат")
+        Dim Т = TXT_панель("Сцена 01" & vbLf & "Быть или не быть")
+        НаUI(Sub()
+                 Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty)
+                 Т.Сцена_RTB.Select(9, 4)
+                 ФормА.Жирность_кн.PerformClick()
+                 ФормА.Начертание_шрифта_кн.PerformClick()
+                 ФормА.MM_кн.PerformClick()
+                 Событие(ФормА.Цв_22_кн, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
+             End Sub)
+        Assert.Same(Т, НаUI(Function() ФормА.Активная_TXT_form))
+        Assert.Equal(HorizontalAlignment.Center, НаUI(Function() Т.Сцена_RTB.SelectionAlignment))
+        Assert.Equal(НаUI(Function() ФормА.Цв_22_кн.ForeColor).ToArgb(), НаUI(Function() Т.Сцена_RTB.SelectionColor).ToArgb())
+        ' Наклон меняется по буквам: шрифт смотрим у букв выделенного и у буквы вне его
+        Dim Стиль = Function(i As Integer) НаUI(Function()
+                                                    Т.Сцена_RTB.Select(i, 1)
+                                                    Return Т.Сцена_RTB.SelectionFont.Style
+                                                End Function)
+        Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Стиль(9))
+        Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Стиль(12))
+        Assert.Equal(FontStyle.Regular, Стиль(13))
+    End Sub
+
+    <Fact>
+    Sub Окно_шрифтов_меняет_шрифт_и_размер_выделенного_и_хранит_место_в_Шрифты_ini()
+        Загрузить("Шрифты")
+        Dim Т = TXT_панель("Сцена 01" & vbLf & "Быть или не быть")
+        Dim Ini = Application.StartupPath & "\Шрифты.ini"
+        File.WriteAllLines(Ini, {"Top=40", "Left=50"})
+        Try
+            НаUI(Sub()
+                     Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty)
+                     Т.Сцена_RTB.Select(9, 4)
+                     ФормА.Н_12_кн.PerformClick()
+                 End Sub)
+            Assert.True(Ждать(Function() Шрифты.Visible AndAlso Шрифты.НАЗВ_шрифта_RTB.Lines.Length > 1))
+            Assert.Equal(New Point(50, 40), НаUI(Function() Шрифты.Location))
+            ' Строка списка шрифтов (кроме первой) задаёт шрифт выделенного текста сцены
+            Dim Имя = НаUI(Function()
+                               Dim Л = Шрифты.НАЗВ_шрифта_RTB
+                               Л.Select(Л.GetFirstCharIndexFromLine(1), 0)
+                               Return Л.Lines(1)
+                           End Function)
+            НаUI(Sub()
+                     Шрифты.РАЗМ_шрифта_lbox.SelectedItem = Шрифты.РАЗМ_шрифта_lbox.Items.Cast(Of Object).First(Function(x) CStr(x) = "20")
+                     Шрифты.Размер_шрифта_ПЛЮС_кн.PerformClick()
+                 End Sub)
+            Dim Шрифт = НаUI(Function()
+                                 Т.Сцена_RTB.Select(10, 1)
+                                 Return Т.Сцена_RTB.SelectionFont
+                             End Function)
+            Assert.Equal(Имя, Шрифт.Name)
+            Assert.Equal(21.0F, Шрифт.Size)
+            НаUI(Sub()
+                     Шрифты.Location = New Point(70, 80)
+                     Шрифты.Сохр_настр_кн.PerformClick()
+                     Шрифты.Закрыть_кн.PerformClick()
+                 End Sub)
+            Assert.Contains("Top=80", File.ReadAllLines(Ini))
+            Assert.Contains("Left=70", File.ReadAllLines(Ini))
+        Finally
+            File.Delete(Ini)
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Кнопка_сцены_из_текста_показывает_свою_TXT_панель()
+        Загрузить("Кнопки сцен")
+        Dim Т = TXT_панель("Сцена 01" & vbLf & "Раз" & vbLf & "Сцена 02" & vbLf & "Два")
+        НаUI(Sub() ФормА.Обновить_кнн_Сцен_кн.PerformClick())
+        Dim Кн = НаUI(Function() CType(ФормА.Controls("Сцена_02_кннн"), Button))
+        Assert.Equal("Сц 02", НаUI(Function() Кн.Text))
+        Assert.Equal("TXT 01•Сцена 02", НаUI(Function() CStr(Кн.Tag)))
+        Assert.Equal("Сц 01", НаUI(Function() ФормА.Controls("Сцена_01_кннн").Text))
+        НаUI(Sub() Вызвать(Т, "Скрыть_TXT_панель_кн_Click", Nothing, EventArgs.Empty))
+        НаUI(Sub() Кн.PerformClick())
+        Assert.True(НаUI(Function() Т.Visible))
+        Assert.Same(Т, НаUI(Function() ФормА.Активная_TXT_form))
+        Assert.True(НаUI(Function() ФормА.Метка_тек_сцены_PB.Visible))
+        Assert.Equal(НаUI(Function() Кн.Top + 8), НаUI(Function() ФормА.Метка_тек_сцены_PB.Top))
+        Assert.DoesNotContain("не найден", НаUI(Function() ФормА.Tablo.Text))
+    End Sub
+
+    <Fact>
+    Sub ЗВ_панель_привязывается_к_выделенной_фразе_сцены_и_отвязывается()
+        Dim П = Панель_со_звуком("Привязка")
+        Dim Т = TXT_панель("Сцена 01" & vbLf & "Где-то гром гремит вдали" & vbLf & "Конец")
+        НаUI(Sub() Т.Сцена_RTB.Select(Т.Сцена_RTB.Text.IndexOf("гром"), 11))
+        ' Перетаскивание мышью на заголовок сцены здесь не повторить: панель над ним, как после PB_MouseMove
+        НаUI(Sub()
+                 П.ЗВ_форма_на_оранж_поле = True
+                 П.Форма_привв = Т
+             End Sub)
+        Нажать_в_окне(Of Выбор_привязки_к_фразе)(Function(f) f.Да_привязать_кн)
+        Без_повторной_Load(П)
+        НаUI(Sub() Событие(П.PB, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
+        Assert.Same(Т.PANELL, НаUI(Function() П.Parent))
+        Assert.Equal("TXT 01", НаUI(Function() П.Поле_прив))
+        Assert.Equal("гром гремит", НаUI(Function() П.Привяз))
+        Assert.Equal({"TXT 01", "гром гремит"}, НаUI(Function() Split(CStr(П.Tag), "•").Skip(1).Take(2).ToArray()))
+        Dim Фраза = НаUI(Function()
+                             Т.Сцена_RTB.Select(Т.Сцена_RTB.Text.IndexOf("гром") + 1, 1)
+                             Return {Т.Сцена_RTB.SelectionFont.Bold, Т.Сцена_RTB.SelectionColor.ToArgb() = ФормА.Цв_метки_звука_кн.ForeColor.ToArgb()}
+                         End Function)
+        Assert.Equal({True, True}, Фраза)
+        НаUI(Sub()
+                 П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                 Свва_юнита.Отвязать()
+             End Sub)
+        Assert.Same(НаUI(Function() ФормА.PANELL), НаUI(Function() П.Parent))
+        Assert.Equal("", НаUI(Function() П.Поле_прив))
+        Assert.Equal("", НаUI(Function() Split(CStr(П.Tag), "•")(1)))
+    End Sub
+
+End Class
