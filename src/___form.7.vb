@@ -196,13 +196,13 @@ Partial Public Class ЗВ_form
             End If
         End If
     End Sub
-    Private Sub ЗВ_form_Activated(sender As Object, e As EventArgs)
+    Private Sub ЗВ_form_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ФормА.ДеАктивировать_ЗВпанели()
     End Sub
-    Private Sub ЗВ_form_Deactivate(sender As Object, e As EventArgs)
+    Private Sub ЗВ_form_Deactivate(sender As Object, e As EventArgs) Handles Me.Deactivate
         ДЕактивировать_ЗВ_form()
     End Sub
-    Private Sub inn_кн_Click(sender As Object, e As EventArgs)
+    Private Sub inn_кн_Click(sender As Object, e As EventArgs) Handles inn_кн.Click
         ФормА.HideTABLOs()
         ФормА.HideTABLOs_Tablo()
         ФормА.HideTABLOs_Подск()
@@ -294,7 +294,7 @@ Partial Public Class ЗВ_form
             Цвет_шрифта_и_pad_кнн_inn_out()
         End If
     End Sub
-    Private Sub inn_кн_MouseHover(sender As Object, e As EventArgs)
+    Private Sub inn_кн_MouseHover(sender As Object, e As EventArgs) Handles inn_кн.MouseHover
         If inn_кн.Tag = "Кн_красн" Then
             Норма_гр = Норма_громк_lbl.Text
             ФормА.В_Tablo("Ролик" & vbCr & Chr(34) & КН.Text & Chr(34) & vbCr & "зв" & "учать не будет" & vbCr & "или будет звучать слишком тихо," & vbCr & "т.к. его штатная громкость слишком мала" & ":" &
@@ -308,13 +308,13 @@ Partial Public Class ЗВ_form
             End If
         End If
     End Sub
-    Private Sub inn_кн_MouseLeave(sender As Object, e As EventArgs)
+    Private Sub inn_кн_MouseLeave(sender As Object, e As EventArgs) Handles inn_кн.MouseLeave
         ' Hides the tooltip only if it is the low-volume warning shown on hover.
         If inn_кн.Tag = "Кн_красн" AndAlso ФормА.Tablo.Text.Contains("или будет звучать слишком тихо") Then
             ФормА.HideTABLOs_Tablo()
         End If
     End Sub
-    Private Sub out_кн_Click(sender As Object, e As EventArgs)
+    Private Sub out_кн_Click(sender As Object, e As EventArgs) Handles out_кн.Click
         ФормА.HideTABLOs()
         ФормА.HideTABLOs_Tablo()
         ФормА.HideTABLOs_Подск()
@@ -458,7 +458,7 @@ Partial Public Class ЗВ_form
     ''' <summary>
     ''' The handler only delegates, so the tick can also be driven by calling inn_тмр_тик directly.
     ''' </summary>
-    Private Sub inn_тмр_Tick(sender As Object, e As EventArgs)
+    Private Sub inn_тмр_Tick(sender As Object, e As EventArgs) Handles inn_тмр.Tick
         inn_тмр_тик()
     End Sub
     Public Sub inn_тмр_тик()
@@ -480,7 +480,7 @@ Partial Public Class ЗВ_form
     ''' <summary>
     ''' Same delegation for the fade-out tick.
     ''' </summary>
-    Private Sub out_тмр_Tick(sender As Object, e As EventArgs)
+    Private Sub out_тмр_Tick(sender As Object, e As EventArgs) Handles out_тмр.Tick
         out_тмр_тик()
     End Sub
     Public Sub out_тмр_тик()
