@@ -664,6 +664,10 @@ Partial Public Class ФормА
 
         Форвайтон.Разлив()
     End Sub
+    ' Остальные таймеры и метки лицензии: та же проверка (у зарегистрированной копии ППД() их останавливает)
+    Private Sub PP_10_тк(sender As Object, e As EventArgs) Handles PP_10.Tick, ТCТ_ic_10.Tick, ТCТ_ic_wn.Tick, ИЧ_ее_wm.Tick, ИЧ_рв.Tick, ИЧ_is_lbl.Click, ИЧ_is_lbl.TextChanged, ИЧ_рв_lbl.Click, ИЧ_рв_lbl.TextChanged
+        ТCТ_is_10_т()
+    End Sub
 
 #End Region
 

@@ -65,6 +65,11 @@ Partial Public Class ФормА
 
     End Sub
 
+    ' Рамка выделения рисуется, пока мышь протягивается по PANELL
+    Private Sub PANELL_Paint(sender As Object, e As PaintEventArgs) Handles PANELL.Paint
+        If isSelecting Then e.Graphics.DrawRectangle(Pens.LimeGreen, selectionRect)
+    End Sub
+
 
     Private Sub ФормА_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 
