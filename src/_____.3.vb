@@ -428,4 +428,76 @@ Partial Public Class Настр
         Next
     End Sub
 
+    ''' <summary>
+    ''' Цвет выбирается в диалоге: у кнопки фона текстовых полей фон, у остальных цвет шрифта.
+    ''' </summary>
+    Private Sub Осн_цвет_кн_Click(sender As Object, e As EventArgs) Handles Осн_цвет_кн.Click, Цв_22_кн.Click, Цв_33_кн.Click, Цв_44_кн.Click, Цв_метки_звука_кн.Click, Цвет_фона_текстовых_полей_кн.Click
+        Dim Фон As Boolean = sender Is Цвет_фона_текстовых_полей_кн
+        Using colorDialog As New ColorDialog
+            colorDialog.Color = If(Фон, sender.BackColor, sender.ForeColor)
+            If colorDialog.ShowDialog = DialogResult.OK Then
+                If Фон Then
+                    sender.BackColor = colorDialog.Color
+                    Цвет_фона_остальных_кнопок_и_всех_текстовых_полей()
+                Else
+                    sender.ForeColor = colorDialog.Color
+                End If
+            End If
+        End Using
+        Focuss.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Цвет повторяется на одноимённой кнопке ФормА. Пока окно скрыто (создание, чтение Настр.ini),
+    ''' цвета в ФормА переносит Обновить_настр_окна_настр.
+    ''' </summary>
+    Private Sub Осн_цвет_кн_ForeColorChanged(sender As Object, e As EventArgs) Handles Осн_цвет_кн.ForeColorChanged, Цв_22_кн.ForeColorChanged, Цв_33_кн.ForeColorChanged, Цв_44_кн.ForeColorChanged, Цв_метки_звука_кн.ForeColorChanged
+        If Not Visible Then Exit Sub
+        ФормА.Controls.Find(sender.Name, True)(0).ForeColor = sender.ForeColor
+    End Sub
+
+    Private Sub Выбрать_папку_хранения_спектаклей_кн_Click(sender As Object, e As EventArgs) Handles Выбрать_папку_хранения_спектаклей_кн.Click
+        ФормА.HideTABLOs()
+        ФормА.HideTABLOs_Tablo()
+        ФормА.HideTABLOs_Подск()
+        Using folderDialog As New FolderBrowserDialog
+            folderDialog.Description = "Выберите папку хранения спектаклей"
+            folderDialog.SelectedPath = Trim(Папка_хранения_спектаклей_тб.Text)
+            If folderDialog.ShowDialog() = DialogResult.OK Then
+                Папка_хранения_спектаклей_тб.Text = folderDialog.SelectedPath
+            End If
+        End Using
+        Focuss.Focus()
+    End Sub
+
+    ''' <summary>
+    ''' Несуществующий путь пишется красным; пустой путь редактора допустим.
+    ''' </summary>
+    Private Sub ПП_тб_TextChanged(sender As Object, e As EventArgs) Handles ПП_ехе_аудио_ред_1_тб.TextChanged, ПП_ехе_аудио_ред_2_тб.TextChanged, Папка_хранения_спектаклей_тб.TextChanged
+        Dim ПП As String = Trim(sender.Text)
+        sender.ForeColor = If(ПП = "" OrElse File.Exists(ПП) OrElse Directory.Exists(ПП), Color.Gainsboro, Color.Tomato)
+    End Sub
+
+    ''' <summary>
+    ''' По кнопке сообщается и неудача проверки, и то, что версия последняя.
+    ''' </summary>
+    Private Sub Пров_наличие_нов_верс_кн_Click(sender As Object, e As EventArgs) Handles Пров_наличие_нов_верс_кн.Click
+        Пров_свежей_версии_прогр_по_кнопке = True
+        ФормА.Пров_свеж_верс_2()
+    End Sub
+
+    Private Sub Кнопку_наверх_кн_MouseEnter(sender As Object, e As EventArgs) Handles Закрыть_кн.MouseEnter, Свернуть_кн.MouseEnter, Опрогр_кн.MouseEnter, Обнов_настр_кн.MouseEnter, Сохр_настр_кн.MouseEnter
+        CType(sender, Button).BringToFront()
+    End Sub
+
+    ' Таймеры лицензии: та же проверка, что у таймеров ФормА (ППД)
+    Private Sub SD_тк(sender As Object, e As EventArgs) Handles SD.Tick, ТCТ_ic_сс.Tick, СT_н_т.Tick
+        Форвайтон.Проф_в_НТФР()
+        If Форвайтон.РЕ = "++++" Then
+            CType(sender, Timer).Stop()
+            Exit Sub
+        End If
+        Форвайтон.Разлив()
+    End Sub
+
 End Class
