@@ -212,7 +212,7 @@ Partial Public Class ЗВ_form
             Focuss.Focus()
             Exit Sub
         End If
-        PB_Mouse_клик(e)
+        PB_Mouse_клик(Nothing) ' Click приходит и без координат мыши (клавиатура, Mono), а e здесь не нужен
         inn_кн_клик()
         Update()
         ФормА.Tablo.BringToFront()
@@ -325,7 +325,7 @@ Partial Public Class ЗВ_form
         Нажата_кн_out = True
         out_кн_клик()
         Update()
-        PB_Mouse_клик(e)
+        PB_Mouse_клик(Nothing)
         Focuss.Focus()
     End Sub
     Public Sub out_кн_клик()
