@@ -167,7 +167,7 @@ Partial Public Class ФормА
 
     Private isSelecting As Boolean
     Private selectionStartPoint As Point
-    Public selectedForms As List(Of Form)
+    Public selectedForms As New List(Of Form)
     Private dragStartPoint As Point
 #End Region
 
