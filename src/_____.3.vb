@@ -428,9 +428,7 @@ Partial Public Class Настр
         Next
     End Sub
 
-    ''' <summary>
-    ''' Цвет выбирается в диалоге: у кнопки фона текстовых полей фон, у остальных цвет шрифта.
-    ''' </summary>
+    ' Цвет выбирается в диалоге: у кнопки фона текстовых полей фон, у остальных цвет шрифта
     Private Sub Осн_цвет_кн_Click(sender As Object, e As EventArgs) Handles Осн_цвет_кн.Click, Цв_22_кн.Click, Цв_33_кн.Click, Цв_44_кн.Click, Цв_метки_звука_кн.Click, Цвет_фона_текстовых_полей_кн.Click
         Dim Фон As Boolean = sender Is Цвет_фона_текстовых_полей_кн
         Using colorDialog As New ColorDialog
@@ -447,10 +445,7 @@ Partial Public Class Настр
         Focuss.Focus()
     End Sub
 
-    ''' <summary>
-    ''' Цвет повторяется на одноимённой кнопке ФормА. Пока окно скрыто (создание, чтение Настр.ini),
-    ''' цвета в ФормА переносит Обновить_настр_окна_настр.
-    ''' </summary>
+    ' Цвет повторяется на одноимённой кнопке ФормА; пока окно скрыто (создание, чтение Настр.ini), их переносит Обновить_настр_окна_настр
     Private Sub Осн_цвет_кн_ForeColorChanged(sender As Object, e As EventArgs) Handles Осн_цвет_кн.ForeColorChanged, Цв_22_кн.ForeColorChanged, Цв_33_кн.ForeColorChanged, Цв_44_кн.ForeColorChanged, Цв_метки_звука_кн.ForeColorChanged
         If Not Visible Then Exit Sub
         ФормА.Controls.Find(sender.Name, True)(0).ForeColor = sender.ForeColor
@@ -470,17 +465,13 @@ Partial Public Class Настр
         Focuss.Focus()
     End Sub
 
-    ''' <summary>
-    ''' Несуществующий путь пишется красным; пустой путь редактора допустим.
-    ''' </summary>
+    ' Несуществующий путь пишется красным; пустой путь редактора допустим
     Private Sub ПП_тб_TextChanged(sender As Object, e As EventArgs) Handles ПП_ехе_аудио_ред_1_тб.TextChanged, ПП_ехе_аудио_ред_2_тб.TextChanged, Папка_хранения_спектаклей_тб.TextChanged
         Dim ПП As String = Trim(sender.Text)
         sender.ForeColor = If(ПП = "" OrElse File.Exists(ПП) OrElse Directory.Exists(ПП), Color.Gainsboro, Color.Tomato)
     End Sub
 
-    ''' <summary>
-    ''' По кнопке сообщается и неудача проверки, и то, что версия последняя.
-    ''' </summary>
+    ' По кнопке сообщается и неудача проверки, и то, что версия последняя
     Private Sub Пров_наличие_нов_верс_кн_Click(sender As Object, e As EventArgs) Handles Пров_наличие_нов_верс_кн.Click
         Пров_свежей_версии_прогр_по_кнопке = True
         ФормА.Пров_свеж_верс_2()
