@@ -230,4 +230,163 @@ Public Class ПанелиTests
         Остановить_все()
     End Sub
 
+    <Fact>
+    Sub Ползунки_громкости_и_баланса_меняют_звук_играющей_панели_а_не_её_норму()
+        Чистый_спектакль()
+        Dim П = Панель_со_звуком(3, Стерео:=True)
+        НаUI(Sub() Нажать(П.КН))
+        Assert.True(Ждать(Function() Пик(0, 0) > 0.2 AndAlso Пик(0, 1) > 0.2))
+        НаUI(Sub()
+                 ' Громкость вверх до упора, баланс влево до упора
+                 Мышь(ФормА.Полз_ГР_кн, "MouseDown", MouseButtons.Left)
+                 Мышь(ФормА.Полз_ГР_кн, "MouseMove", MouseButtons.Left, 5, -1000)
+                 Мышь(ФормА.Полз_ГР_кн, "MouseUp", MouseButtons.Left)
+                 Мышь(ФормА.Полз_LR_кн, "MouseDown", MouseButtons.Left)
+                 Мышь(ФормА.Полз_LR_кн, "MouseMove", MouseButtons.Left, -1000, 5)
+                 Мышь(ФормА.Полз_LR_кн, "MouseUp", MouseButtons.Left)
+                 Assert.Equal({"100", "-100"}, {ФормА.Громк_служ_lbl.Text, ФормА.Пан_служ_lbl.Text})
+                 Assert.Equal({"50", "0"}, Split(CStr(П.Tag), "•").Skip(5).Take(2))
+             End Sub)
+        Assert.True(Ждать(Function() Пик(0, 0) > 0.45 AndAlso Пик(0, 1) = 0))
+        ' Двойной клик по лункам возвращает норму панели
+        НаUI(Sub()
+                 Мышь(ФормА.Lunka_дв_ГР_pnl, "MouseDoubleClick", MouseButtons.Left)
+                 Мышь(ФормА.Lunka_дв_LR_pnl, "MouseDoubleClick", MouseButtons.Left)
+             End Sub)
+        Assert.True(Ждать(Function() Math.Abs(Пик(0, 0) - 0.25) < 0.02 AndAlso Math.Abs(Пик(0, 1) - 0.25) < 0.02))
+        Остановить_все()
+    End Sub
+
+    <Fact>
+    Sub Наушники_играют_на_устройстве_прослушки_из_Настр_ini_и_не_мешают_штатной_игре()
+        Чистый_спектакль()
+        Dim Ini = Path.Combine(Application.StartupPath, "Настр.ini"), Было = File.ReadAllLines(Ini)
+        Try
+            File.WriteAllLines(Ini, Было.Concat({"ЗВ_устрво_прослушки=" & НаUI(Function() CStr(ФормА.devices(1).ID))}))
+            НаUI(Sub() Настр.Обновить_настр_окна_настр())
+            Dim П = Панель_со_звуком(2)
+            НаUI(Sub() Нажать(П.Прослушка_кн))
+            Assert.True(НаUI(Function() П.Режим_прослушки AndAlso Состояние(П) = PlaybackState.Playing))
+            Assert.True(Ждать(Function() Пик(1) > 0.2 AndAlso Пик(0) = 0))
+            НаUI(Sub()
+                     ' Второе нажатие останавливает прослушку
+                     Нажать(П.Прослушка_кн)
+                     Assert.Equal(PlaybackState.Stopped, Состояние(П))
+                     Assert.False(П.Режим_прослушки)
+                     ' Во время штатной игры наушники отказывают
+                     Нажать(П.КН)
+                     Нажать(П.Прослушка_кн)
+                     Assert.Contains("не допускается.", ФормА.Tablo.Text)
+                     Assert.Equal(PlaybackState.Playing, Состояние(П))
+                 End Sub)
+            Assert.True(Ждать(Function() Пик(0) > 0.2))
+            Остановить_все()
+        Finally
+            File.WriteAllLines(Ini, Было)
+            НаUI(Sub() Настр.Обновить_настр_окна_настр())
+        End Try
+    End Sub
+
+    <Fact>
+    Sub Красная_очередь_запускает_следующий_номер_и_метит_зелёным_следующий_за_ним()
+        Чистый_спектакль()
+        Dim П = {Панель_со_звуком(2), Панель_со_звуком(2), Панель_со_звуком(2)}
+        НаUI(Sub()
+                 For i = 0 To 2
+                     Вводы.Enqueue((i + 1).ToString)
+                     Мышь(П(i).Очередь_lbl, "MouseClick", MouseButtons.Right)
+                     Мышь(П(i).Очередь_lbl, "MouseClick", MouseButtons.Left)
+                     Assert.Equal(Color.FromArgb(192, 0, 0), П(i).Очередь_lbl.BackColor)
+                 Next
+                 ' Первой панели в карточке: останов за 1 с до конца
+                 Мышь(П(0).PB, "MouseDoubleClick", MouseButtons.Left)
+                 Вызвать(Свва_юнита.out_lbl, "OnClick", EventArgs.Empty)
+                 Свва_юнита.out_нисп.Text = "1"
+                 Нажать(Свва_юнита.ПРИМЕНИТЬ_и_закрыть_кн)
+                 Нажать(П(0).КН)
+             End Sub)
+        Assert.True(Ждать(Function() Состояние(П(1)) = PlaybackState.Playing, 3000))
+        НаUI(Sub()
+                 Assert.Equal(PlaybackState.Playing, Состояние(П(0)))
+                 Assert.Equal("КН_след", CStr(П(2).КН.Tag))
+                 Assert.Same(П(1), ФормА.Активная_ЗВ_form)
+                 ' Повтор номера очереди
+                 Вводы.Enqueue("2")
+                 Мышь(П(2).Очередь_lbl, "MouseClick", MouseButtons.Right)
+                 Assert.Contains("есть ЗВ панели с одинаковыми номерами очереди.", ФормА.Tablo.Text)
+             End Sub)
+        Остановить_все()
+    End Sub
+
+    <Fact>
+    Sub Клавиши_пробел_F11_2_и_0_управляют_активной_панелью_пока_включены_в_настройках()
+        Чистый_спектакль()
+        Dim П = Панель_со_звуком(3)
+        НаUI(Sub()
+                 П.PB_Mouse_клик(Nothing)
+                 Клавиша(ФормА, Keys.Space)
+                 Assert.Equal(PlaybackState.Playing, Состояние(П))
+                 Клавиша(ФормА, Keys.F11)
+                 Assert.Equal(PlaybackState.Paused, Состояние(П))
+                 Клавиша(ФормА, Keys.F11)
+                 Assert.Equal(PlaybackState.Playing, Состояние(П))
+             End Sub)
+        Threading.Thread.Sleep(800)
+        НаUI(Sub()
+                 Клавиша(ФормА, Keys.Space)
+                 Assert.Equal(PlaybackState.Stopped, Состояние(П))
+                 Dim Маркер = CLng(П.Бел_маркер_fraction * П.NApl.audioFile_Reader.Length)
+                 Assert.True(Маркер > 0)
+                 Клавиша(ФормА, Keys.D2)
+                 Assert.Equal(PlaybackState.Playing, Состояние(П))
+                 Assert.True(П.NApl.audioFile_Reader.Position >= Маркер)
+                 Клавиша(ФормА, Keys.D0)
+                 Assert.True(П.NApl.audioFile_Reader.Position < Маркер)
+                 Клавиша(ФормА, Keys.Space)
+                 Assert.Equal(PlaybackState.Stopped, Состояние(П))
+                 ' Пробел, выключенный в настройках, не действует
+                 Настр.Старт_стоп_V.Checked = False
+                 Клавиша(ФормА, Keys.Space)
+                 Настр.Старт_стоп_V.Checked = True
+                 Assert.Equal(PlaybackState.Stopped, Состояние(П))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub Длительность_позиция_и_остаток_мм_сс_считаются_по_позиции_плеера()
+        Чистый_спектакль()
+        Dim П = Панель_со_звуком(65)
+        НаUI(Sub()
+                 Assert.Equal("01:05", П.Осталось_lbl.Text)
+                 Нажать(П.КН)
+                 For Each Т In {"62:01:02:00:03", "5.2:00:05:01:00"}.Select(Function(x) x.Split(":"c))
+                     П.NApl.audioFile_Reader.CurrentTime = TimeSpan.FromSeconds(Double.Parse(Т(0), Globalization.CultureInfo.InvariantCulture))
+                     П.Обновить_сост_плеера()
+                     Assert.Equal({"01:05", Т(1) & ":" & Т(2), Т(3) & ":" & Т(4)}, {П.Длитть_lbl.Text, П.Позиция_lbl.Text, П.Осталось_lbl.Text})
+                 Next
+                 ' В конце файла панель останавливается, остаток снова равен длительности
+                 П.NApl.audioFile_Reader.Position = П.NApl.audioFile_Reader.Length
+                 П.Обновить_сост_плеера()
+             End Sub)
+        Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Stopped AndAlso П.Осталось_lbl.Text = "01:05"))
+    End Sub
+
+    <Fact>
+    Sub Tag_панели_поля_по_порядку_поля_9_11_необязательны()
+        Чистый_спектакль()
+        Dim П = Добавить_панель()
+        Dim ID = НаUI(Function() CStr(ФормА.devices(1).ID))
+        НаUI(Sub()
+                 ' Старый Tag из 9 полей: устройство "0", режимы выключены
+                 П.Tag = "Гром ±±±± вдали•••к.png•з.wav•70•-100•3•4"
+                 П.Применить_Tag()
+                 Assert.Equal("Гром" & vbCrLf & "вдали", П.КН.Text)
+                 Assert.Equal({"70", "L     ", "3", "4", "0", "False", "False"}, {П.Норма_громк_lbl.Text, П.pauza_кн.Text, П.inn, П.out, П.Звустр, CStr(П.Способ_запуска_inn), CStr(П.Способ_останов_out)})
+                 Assert.Equal("файл НЕ СУЩ", П.Длитть_lbl.Text & " " & П.Позиция_lbl.Text & П.Осталось_lbl.Text)
+                 П.Tag = "Гром•••••20•100•0•1•" & ID & "•True•True"
+                 П.Применить_Tag()
+                 Assert.Equal({"Гром", "20", "   R", "0", "1", ID, "True", "True"}, {П.КН.Text, П.Норма_громк_lbl.Text, П.pauza_кн.Text, П.inn, П.out, П.Звустр, CStr(П.Способ_запуска_inn), CStr(П.Способ_останов_out)})
+             End Sub)
+    End Sub
+
 End Class
