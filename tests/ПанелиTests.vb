@@ -122,6 +122,77 @@ Public Class ПанелиTests
     End Sub
 
     <Fact>
+    Sub Удаление_панели_правым_кликом_по_картинке_и_клавишей_Del_только_после_да()
+        Чистый_спектакль()
+        Dim П1 = Панель_со_звуком(2), П2 = Добавить_панель(), П3 = Добавить_панель()
+        НаUI(Sub()
+                 Нажать(П1.КН)
+                 Ответы.Enqueue(DialogResult.No)
+                 Клик(П1.PB, MouseButtons.Right)
+                 Assert.False(П1.IsDisposed)
+                 Ответы.Enqueue(DialogResult.Yes)
+                 Клик(П1.PB, MouseButtons.Right)
+                 Assert.Contains("Удалить звуковую панель", Сообщения.Last())
+                 Assert.True(П1.IsDisposed)
+                 Assert.Equal(PlaybackState.Stopped, Состояние(П1))
+                 Assert.Equal("2", ФормА.Панелей_lbl.Text)
+                 ' Del удаляет панели в зелёной рамке группы
+                 П2.Пометить_ЗВ_форму_зелёной_рамкой_группового_перемещения_ЗВ_форм()
+                 П3.Пометить_ЗВ_форму_зелёной_рамкой_группового_перемещения_ЗВ_форм()
+                 Ответы.Enqueue(DialogResult.Yes)
+                 Клавиша(ФормА, Keys.Delete)
+                 Assert.Contains("Есть  2  выделенных звуковых панелей.", Сообщения.Last())
+                 Assert.Empty(ФормА.Получить_список_всех_ЗВ_form())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub Клик_выбирает_панель_стрелки_ведут_к_соседней_Esc_снимает_зелёные_рамки()
+        Чистый_спектакль()
+        Dim П = {Добавить_панель(), Добавить_панель(), Добавить_панель()}
+        НаUI(Sub()
+                 For i = 0 To 2
+                     П(i).Надпись = "Панель " & i
+                     П(i).Location = New Point(If(i = 0, 0, 300), If(i = 2, 100, 0))
+                 Next
+                 Клик(П(0).PB)
+                 For Each Шаг In {(Keys.None, 0), (Keys.Right, 1), (Keys.Down, 2), (Keys.Up, 1), (Keys.Left, 0)}
+                     If Шаг.Item1 <> Keys.None Then Вызвать(ФормА, "ProcessCmdKey", New Message(), Шаг.Item1)
+                     Assert.Same(П(Шаг.Item2), ФормА.Активная_ЗВ_form)
+                     Assert.Equal("Панель " & Шаг.Item2, ФормА.Top_Tablo_RR.Text)
+                     Assert.Equal({Color.Gray, Color.Gray, Color.Gray}.Select(Function(c, i) If(i = Шаг.Item2, Color.SandyBrown, c)), П.Select(Function(x) x.age_TT.BackColor))
+                 Next
+                 П(2).Пометить_ЗВ_форму_зелёной_рамкой_группового_перемещения_ЗВ_форм()
+                 Клавиша(ФормА, Keys.Escape)
+                 Assert.Equal({Color.SandyBrown, Color.Gray}, {П(0).age_LL.BackColor, П(2).age_LL.BackColor})
+             End Sub)
+    End Sub
+
+    <Fact>
+    Sub Рамка_выделения_и_перетаскивание_двигают_панели_вместе_по_сетке_Прижать_и_Наверх_выравнивают()
+        Чистый_спектакль()
+        Dim П = {Добавить_панель(), Добавить_панель(), Добавить_панель()}
+        НаUI(Sub()
+                 П(0).Location = New Point(16, 16) : П(1).Location = New Point(16, 96) : П(2).Location = New Point(600, 400)
+                 Мышь(ФормА.PANELL, "MouseDown", MouseButtons.Left, 0, 0)
+                 Мышь(ФормА.PANELL, "MouseMove", MouseButtons.Left, 100, 150)
+                 Мышь(ФормА.PANELL, "MouseUp", MouseButtons.Left, 100, 150)
+                 Assert.Equal(2, ФормА.selectedForms.Count)
+                 Assert.DoesNotContain(П(2), ФормА.selectedForms)
+                 ' Тащим за первую на (+37, +45): обе сдвигаются одинаково, с привязкой к сетке 8 px
+                 Cursor.Position = ФормА.PANELL.PointToScreen(New Point(130, 130))
+                 Мышь(П(0).PB, "MouseDown", MouseButtons.Left, 14, 14)
+                 Cursor.Position = ФормА.PANELL.PointToScreen(New Point(167, 175))
+                 Мышь(П(0).PB, "MouseMove", MouseButtons.Left, 51, 59)
+                 Мышь(П(0).PB, "MouseUp", MouseButtons.Left, 51, 59)
+                 Assert.Equal({New Point(56, 64), New Point(56, 144), New Point(600, 400)}, П.Select(Function(x) x.Location))
+                 Нажать(ФормА.Прижать_к_ЛЕВОМУ_краю_кн)
+                 Нажать(ФормА.Все_БП_ЗВ_панели_наверх_кн)
+                 Assert.Equal({New Point(0, 0), New Point(0, 80), New Point(544, 336)}, П.Select(Function(x) x.Location))
+             End Sub)
+    End Sub
+
+    <Fact>
     Sub Проверки_отмечают_несуществующий_звук_и_наложение_панелей()
         Чистый_спектакль()
         Dim П1 = Панель_со_звуком(1), П2 = Добавить_панель()
@@ -228,6 +299,27 @@ Public Class ПанелиTests
              End Sub)
         Assert.True(Ждать(Function() П.NApl.audioFile_Reader.Position > Позиция AndAlso Пик(0) > 0.2))
         Остановить_все()
+    End Sub
+
+    <Fact>
+    Sub Ctrl_и_кнопка_inn_плавно_запускают_Alt_и_кнопка_out_плавно_гасят_панель()
+        Чистый_спектакль()
+        Dim П = Панель_со_звуком(4)
+        НаUI(Sub()
+                 П.Tag = CStr(П.Tag).Replace("•2•6•", "•1•1•")
+                 П.PB_Mouse_клик(Nothing)
+                 Клавиша(ФормА, Keys.ControlKey)
+                 Assert.Equal(PlaybackState.Playing, Состояние(П))
+                 Assert.InRange(П.NApl.volumeProvider.Volume, 0F, 0.1F)
+             End Sub)
+        Assert.True(Ждать(Function() П.NApl.volumeProvider.Volume = 0.5F AndAlso Not П.inn_тмр.Enabled, 3000))
+        НаUI(Sub() Клавиша(ФормА, Keys.Menu))
+        Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Stopped, 3000))
+        ' То же кнопками панели
+        НаUI(Sub() Нажать(CType(П.Controls.Find("inn_кн", True)(0), Button)))
+        Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Playing AndAlso П.NApl.volumeProvider.Volume = 0.5F, 3000))
+        НаUI(Sub() Нажать(П.out_кн))
+        Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Stopped AndAlso Пик(0) = 0, 3000))
     End Sub
 
     <Fact>
@@ -369,6 +461,46 @@ Public Class ПанелиTests
                  П.Обновить_сост_плеера()
              End Sub)
         Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Stopped AndAlso П.Осталось_lbl.Text = "01:05"))
+    End Sub
+
+    <Fact>
+    Sub Нарастание_до_громкости_панели_за_время_fade_in_затухание_до_тишины_за_fade_out_и_стоп()
+        Чистый_спектакль()
+        Dim П = Панель_со_звуком(4)
+        Dim Громкость = Function() НаUI(Function() П.NApl.volumeProvider.Volume)
+        ' fade in 1 с при норме 50: шаги по 0.01 каждые 20 мс от 8 % нормы
+        НаUI(Sub()
+                 П.Tag = CStr(П.Tag).Replace("•2•6•", "•1•1•")
+                 П.inn_кн_клик()
+                 Assert.Equal(20, П.inn_тмр.Interval)
+             End Sub)
+        Dim Начало = Date.Now, Было = Громкость()
+        Assert.InRange(Было, 0.039F, 0.041F)
+        Do While НаUI(Function() П.inn_тмр.Enabled) AndAlso (Date.Now - Начало).TotalSeconds < 5
+            Dim Сейчас = Громкость()
+            Assert.True(Сейчас >= Было)
+            Было = Сейчас
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.InRange((Date.Now - Начало).TotalSeconds, 0.8, 4)
+        Assert.Equal(0.5F, Громкость())
+        ' fade out 1 с: до нуля, стоп, позиция в начало, громкость снова норма
+        НаUI(Sub() П.out_кн_клик())
+        Начало = Date.Now
+        Assert.True(Ждать(Function() Состояние(П) = PlaybackState.Stopped, 5000))
+        Assert.InRange((Date.Now - Начало).TotalSeconds, 0.8, 4)
+        НаUI(Sub()
+                 Assert.Equal(0L, П.NApl.audioFile_Reader.Position)
+                 Assert.Equal(0.5F, П.NApl.volumeProvider.Volume)
+                 ' Остановленной панели затухать нечего; fade in 0 с даёт норму сразу
+                 П.out_кн_клик()
+                 Assert.False(П.out_тмр.Enabled)
+                 П.Tag = CStr(П.Tag).Replace("•1•1•", "•0•1•")
+                 П.inn_кн_клик()
+                 Assert.False(П.inn_тмр.Enabled)
+                 Assert.Equal(0.5F, П.NApl.volumeProvider.Volume)
+             End Sub)
+        Остановить_все()
     End Sub
 
     <Fact>
