@@ -97,6 +97,7 @@ Public Class КарточкаTests
                  Assert.Null(П.PB.BackgroundImage)
                  Нажать(Свва_юнита.Захват_картинок_кн)
                  Assert.True(Рамка_захвата.Visible)
+                 Рамка_захвата.Bounds = New Rectangle(300, 300, 144, 144)
                  Dim Было = Рамка_захвата.Bounds
                  Клавиша(Рамка_захвата, Keys.Right)
                  Клавиша(Рамка_захвата, Keys.Down)

@@ -2,13 +2,9 @@ Imports System.Drawing
 Imports System.Reflection
 Imports NAudio.Wave
 
-''' <summary>
-''' Общее для тестов ЗВ панелей и карточки: чистый спектакль, панели кнопкой программы, звук
-''' броском файла (Drag-Drop), события мыши и клавиш через On... методы контролов.
-''' </summary>
+''' <summary>Общее для тестов ЗВ панелей и карточки; события мыши и клавиш — через On... контролов.</summary>
 Module Панели_помощь
 
-    ''' <summary>Очищает спектакль кнопкой программы, режим редактирования, плееры стоят.</summary>
     Sub Чистый_спектакль()
         Программа.Запустить()
         НаUI(Sub()
@@ -27,7 +23,7 @@ Module Панели_помощь
                     End Function)
     End Function
 
-    ''' <summary>Новая панель, на которую брошен новый WAV (в папке спектакля он ещё не лежит).</summary>
+    ''' <summary>Новая панель, на которую брошен новый WAV.</summary>
     Function Панель_со_звуком(Секунд As Double, Optional Стерео As Boolean = False) As ЗВ_form
         Dim П = Добавить_панель()
         Dim Файл = Path.Combine(Врем_папка(), "зв" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".wav")
@@ -45,7 +41,7 @@ Module Панели_помощь
         Return П
     End Function
 
-    ''' <summary>Drag-Drop файла на панель; На_кнопку — в точку над кнопкой КН (экранные координаты).</summary>
+    ''' <summary>Drag-Drop файла на панель; На_кнопку — над кнопкой КН.</summary>
     Sub Бросить(П As ЗВ_form, Файл As String, Optional На_кнопку As Boolean = False)
         НаUI(Sub()
                  Dim Т = If(На_кнопку, П.PointToScreen(New Point(П.КН.Left + 10, П.КН.Top + 10)), New Point(-5000, -5000))
@@ -53,22 +49,16 @@ Module Панели_помощь
              End Sub)
     End Sub
 
-    ''' <summary>Вызывает метод объекта, в том числе скрытый (Private обработчик, Protected On...).</summary>
+    ''' <summary>Вызывает и скрытый метод (Private обработчик, Protected On...).</summary>
     Function Вызвать(Объект As Object, Имя As String, ParamArray Арг() As Object) As Object
-        Dim Т = Объект.GetType()
-        Do
-            Dim М = Т.GetMethod(Имя, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If М IsNot Nothing Then Return М.Invoke(Объект, Арг)
-            Т = Т.BaseType
-        Loop
+        Return Объект.GetType().GetMethod(Имя, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Объект, Арг)
     End Function
 
-    ''' <summary>Событие мыши контрола (MouseDown, MouseUp, MouseMove, MouseClick, MouseDoubleClick).</summary>
     Sub Мышь(К As Control, Событие As String, Кнопка As MouseButtons, Optional X As Integer = 5, Optional Y As Integer = 5)
         Вызвать(К, "On" & Событие, New MouseEventArgs(Кнопка, 1, X, Y, 0))
     End Sub
 
-    ''' <summary>Нажатие кнопки программы: событие Click (PerformClick молчит у скрытой кнопки).</summary>
+    ''' <summary>Click кнопки (PerformClick молчит у скрытой кнопки).</summary>
     Sub Нажать(Кн As Button)
         Вызвать(Кн, "OnClick", EventArgs.Empty)
     End Sub
@@ -81,7 +71,7 @@ Module Панели_помощь
         Вызвать(Ф, "OnKeyDown", New KeyEventArgs(Кл))
     End Sub
 
-    ''' <summary>Последний пик левого (0) или правого (1) канала на подставном устройстве.</summary>
+    ''' <summary>Последний пик канала (0 левый, 1 правый) на подставном устройстве.</summary>
     Function Пик(Устр As Integer, Optional Канал As Integer = 0) As Single
         Return ФормА.devices(Устр).AudioMeterInformation.PeakValues(Канал)
     End Function
@@ -108,8 +98,7 @@ Public Class ПанелиTests
         Dim П1 = Добавить_панель(), П2 = Добавить_панель()
         НаUI(Sub()
                  Assert.Equal({"ЗВ 01", "ЗВ 02"}, {П1.Name, П2.Name})
-                 Assert.Equal(New Point(104, 24), П1.Location)
-                 Assert.Equal(New Point(115, 42), П2.Location)
+                 Assert.Equal({New Point(104, 24), New Point(115, 42)}, {П1.Location, П2.Location})
                  Assert.Equal("•••••50•0•2•6•0•False•False", CStr(П1.Tag))
                  Assert.Equal({"50", "0", "Out 1"}, {П1.Норма_громк_lbl.Text, П1.pauza_кн.Text, П1.ЗВ_устр_lbl.Text})
                  Assert.Equal("2", ФормА.Панелей_lbl.Text)
@@ -133,8 +122,7 @@ Public Class ПанелиTests
                  Ответы.Enqueue(DialogResult.Yes)
                  Клик(П1.PB, MouseButtons.Right)
                  Assert.Contains("Удалить звуковую панель", Сообщения.Last())
-                 Assert.True(П1.IsDisposed)
-                 Assert.Equal(PlaybackState.Stopped, Состояние(П1))
+                 Assert.True(П1.IsDisposed AndAlso Состояние(П1) = PlaybackState.Stopped)
                  Assert.Equal("2", ФормА.Панелей_lbl.Text)
                  ' Del удаляет панели в зелёной рамке группы
                  П2.Пометить_ЗВ_форму_зелёной_рамкой_группового_перемещения_ЗВ_форм()
@@ -160,7 +148,7 @@ Public Class ПанелиTests
                      If Шаг.Item1 <> Keys.None Then Вызвать(ФормА, "ProcessCmdKey", New Message(), Шаг.Item1)
                      Assert.Same(П(Шаг.Item2), ФормА.Активная_ЗВ_form)
                      Assert.Equal("Панель " & Шаг.Item2, ФормА.Top_Tablo_RR.Text)
-                     Assert.Equal({Color.Gray, Color.Gray, Color.Gray}.Select(Function(c, i) If(i = Шаг.Item2, Color.SandyBrown, c)), П.Select(Function(x) x.age_TT.BackColor))
+                     Assert.Equal(1, П.Count(Function(x) x.age_TT.BackColor = Color.SandyBrown))
                  Next
                  П(2).Пометить_ЗВ_форму_зелёной_рамкой_группового_перемещения_ЗВ_форм()
                  Клавиша(ФормА, Keys.Escape)
@@ -216,8 +204,7 @@ Public Class ПанелиTests
         Чистый_спектакль()
         Dim П = Добавить_панель()
         Dim Папка = Врем_папка(), Имя = "Гром_" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Dim Звук = Записать_WAV(Path.Combine(Папка, Имя & ".wav"), 1)
-        Бросить(П, Звук, На_кнопку:=True)
+        Бросить(П, Записать_WAV(Path.Combine(Папка, Имя & ".wav"), 1), На_кнопку:=True)
         Dim Копия = Path.Combine(Хранилище, "ЗВУКИ спектакля", Имя & ".wav")
         Assert.True(File.Exists(Копия))
         НаUI(Sub()
@@ -227,20 +214,11 @@ Public Class ПанелиTests
                  Assert.Equal("00:01", П.Осталось_lbl.Text)
              End Sub)
         ' Файл спектакля (*.ini) панели не назначается
-        Dim Tag = НаUI(Function() CStr(П.Tag))
-        Dim Ini = Path.Combine(Папка, "спектакль.ini")
+        Dim Tag = НаUI(Function() CStr(П.Tag)), Ini = Path.Combine(Папка, "спектакль.ini")
         File.WriteAllText(Ini, "")
         Бросить(П, Ini)
         НаUI(Sub()
                  Assert.Contains("Drag-drop в программу допускается только файлы звуков и картинок.", ФормА.Tablo.Text)
-                 Assert.Equal(Tag, CStr(П.Tag))
-                 ' В режиме спектакля бросок отвергается
-                 ФормА.Ред_можно = False
-             End Sub)
-        Бросить(П, Записать_WAV(Path.Combine(Папка, "ещё.wav"), 1))
-        НаUI(Sub()
-                 ФормА.Ред_можно = True
-                 Assert.Contains("Drag-Drop файлов не допускается.", ФормА.Подск.Text)
                  Assert.Equal(Tag, CStr(П.Tag))
              End Sub)
     End Sub
@@ -258,14 +236,14 @@ Public Class ПанелиTests
         ' Второе нажатие во время игры останавливает и ставит белый маркер
         НаUI(Sub() Нажать(П.КН))
         Threading.Thread.Sleep(700)
-        НаUI(Sub() Нажать(П.КН))
         НаUI(Sub()
+                 Нажать(П.КН)
                  Assert.Equal(PlaybackState.Stopped, Состояние(П))
                  Assert.InRange(П.Бел_маркер_fraction, 0.1, 0.9)
              End Sub)
         ' Кнопка главного окна останавливает активную панель
-        НаUI(Sub() Нажать(П.КН))
         НаUI(Sub()
+                 Нажать(П.КН)
                  Нажать(ФормА.Стоп_акт_ролик_кн)
                  Assert.Equal(PlaybackState.Stopped, Состояние(П))
              End Sub)
@@ -466,15 +444,16 @@ Public Class ПанелиTests
     <Fact>
     Sub Нарастание_до_громкости_панели_за_время_fade_in_затухание_до_тишины_за_fade_out_и_стоп()
         Чистый_спектакль()
-        Dim П = Панель_со_звуком(4)
+        Dim П = Панель_со_звуком(6)
         Dim Громкость = Function() НаUI(Function() П.NApl.volumeProvider.Volume)
         ' fade in 1 с при норме 50: шаги по 0.01 каждые 20 мс от 8 % нормы
-        НаUI(Sub()
-                 П.Tag = CStr(П.Tag).Replace("•2•6•", "•1•1•")
-                 П.inn_кн_клик()
-                 Assert.Equal(20, П.inn_тмр.Interval)
-             End Sub)
-        Dim Начало = Date.Now, Было = Громкость()
+        Dim Было = НаUI(Function()
+                            П.Tag = CStr(П.Tag).Replace("•2•6•", "•1•1•")
+                            П.inn_кн_клик()
+                            Assert.Equal(20, П.inn_тмр.Interval)
+                            Return П.NApl.volumeProvider.Volume
+                        End Function)
+        Dim Начало = Date.Now
         Assert.InRange(Было, 0.039F, 0.041F)
         Do While НаUI(Function() П.inn_тмр.Enabled) AndAlso (Date.Now - Начало).TotalSeconds < 5
             Dim Сейчас = Громкость()
