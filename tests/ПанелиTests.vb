@@ -2,10 +2,13 @@ Imports System.Drawing
 Imports System.Reflection
 Imports NAudio.Wave
 
-''' <summary>Общее для тестов ЗВ панелей и карточки; события мыши и клавиш — через On... контролов.</summary>
-Module Панели_помощь
+''' <summary>
+''' Общее для тестов ЗВ панелей и карточки (базовый класс: имена не сталкиваются с помощниками
+''' других файлов); события мыши и клавиш — через On... контролов.
+''' </summary>
+Public MustInherit Class ПанелиTests_База
 
-    Sub Чистый_спектакль()
+    Protected Shared Sub Чистый_спектакль()
         Программа.Запустить()
         НаUI(Sub()
                  ФормА.Ред_можно = True : ФормА.Ред_можно_нельзя()
@@ -15,7 +18,7 @@ Module Панели_помощь
              End Sub)
     End Sub
 
-    Function Добавить_панель() As ЗВ_form
+    Protected Shared Function Добавить_панель() As ЗВ_form
         Return НаUI(Function()
                         Dim Было = ФормА.Получить_список_всех_ЗВ_form()
                         Нажать(ФормА.Добавить_ЗВ_панель_кн)
@@ -24,7 +27,7 @@ Module Панели_помощь
     End Function
 
     ''' <summary>Новая панель, на которую брошен новый WAV.</summary>
-    Function Панель_со_звуком(Секунд As Double, Optional Стерео As Boolean = False) As ЗВ_form
+    Protected Shared Function Панель_со_звуком(Секунд As Double, Optional Стерео As Boolean = False) As ЗВ_form
         Dim П = Добавить_панель()
         Dim Файл = Path.Combine(Врем_папка(), "зв" & Guid.NewGuid().ToString("N").Substring(0, 8) & ".wav")
         If Стерео Then
@@ -42,7 +45,7 @@ Module Панели_помощь
     End Function
 
     ''' <summary>Drag-Drop файла на панель; На_кнопку — над кнопкой КН.</summary>
-    Sub Бросить(П As ЗВ_form, Файл As String, Optional На_кнопку As Boolean = False)
+    Protected Shared Sub Бросить(П As ЗВ_form, Файл As String, Optional На_кнопку As Boolean = False)
         НаUI(Sub()
                  Dim Т = If(На_кнопку, П.PointToScreen(New Point(П.КН.Left + 10, П.КН.Top + 10)), New Point(-5000, -5000))
                  П.Me_DragDrop(П, New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {Файл}), 0, Т.X, Т.Y, DragDropEffects.Copy, DragDropEffects.None))
@@ -50,37 +53,37 @@ Module Панели_помощь
     End Sub
 
     ''' <summary>Вызывает и скрытый метод (Private обработчик, Protected On...).</summary>
-    Function Вызвать(Объект As Object, Имя As String, ParamArray Арг() As Object) As Object
+    Protected Shared Function Вызвать(Объект As Object, Имя As String, ParamArray Арг() As Object) As Object
         Return Объект.GetType().GetMethod(Имя, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Объект, Арг)
     End Function
 
-    Sub Мышь(К As Control, Событие As String, Кнопка As MouseButtons, Optional X As Integer = 5, Optional Y As Integer = 5)
+    Protected Shared Sub Мышь(К As Control, Событие As String, Кнопка As MouseButtons, Optional X As Integer = 5, Optional Y As Integer = 5)
         Вызвать(К, "On" & Событие, New MouseEventArgs(Кнопка, 1, X, Y, 0))
     End Sub
 
     ''' <summary>Click кнопки (PerformClick молчит у скрытой кнопки).</summary>
-    Sub Нажать(Кн As Button)
+    Protected Shared Sub Нажать(Кн As Button)
         Вызвать(Кн, "OnClick", EventArgs.Empty)
     End Sub
 
-    Sub Клик(К As Control, Optional Кнопка As MouseButtons = MouseButtons.Left)
+    Protected Shared Sub Клик(К As Control, Optional Кнопка As MouseButtons = MouseButtons.Left)
         Мышь(К, "MouseDown", Кнопка) : Мышь(К, "MouseUp", Кнопка)
     End Sub
 
-    Sub Клавиша(Ф As Form, Кл As Keys)
+    Protected Shared Sub Клавиша(Ф As Form, Кл As Keys)
         Вызвать(Ф, "OnKeyDown", New KeyEventArgs(Кл))
     End Sub
 
     ''' <summary>Последний пик канала (0 левый, 1 правый) на подставном устройстве.</summary>
-    Function Пик(Устр As Integer, Optional Канал As Integer = 0) As Single
+    Protected Shared Function Пик(Устр As Integer, Optional Канал As Integer = 0) As Single
         Return ФормА.devices(Устр).AudioMeterInformation.PeakValues(Канал)
     End Function
 
-    Function Состояние(П As ЗВ_form) As PlaybackState
+    Protected Shared Function Состояние(П As ЗВ_form) As PlaybackState
         Return П.NApl.waveOut.PlaybackState
     End Function
 
-    Sub Остановить_все()
+    Protected Shared Sub Остановить_все()
         НаUI(Sub()
                  For Each П In ФормА.Получить_список_всех_ЗВ_form()
                      П.Быстрый_плавный_СТОП()
@@ -88,9 +91,10 @@ Module Панели_помощь
              End Sub)
     End Sub
 
-End Module
+End Class
 
 Public Class ПанелиTests
+    Inherits ПанелиTests_База
 
     <Fact>
     Sub Добавление_ЗВ_панелей_кнопкой_в_свободные_места_с_настройками_по_умолчанию()
