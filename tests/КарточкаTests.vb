@@ -15,7 +15,7 @@ Public Class КарточкаTests
         Dim Место = НаUI(Function() ФормА.Location)
         Try
             НаUI(Sub()
-                     Мышь(П.PB, "MouseDoubleClick", MouseButtons.Left)
+                     Мышь(П.PB, "MouseDoubleClick")
                      Assert.True(Свва_юнита.Visible)
                      Assert.Equal("        Карточка ЗВ панели    ЗВ 01", Свва_юнита.Top_lbl.Text)
                      Assert.Equal(П.ППзвук, Свва_юнита.ПП_звук_тб.Text)
@@ -42,7 +42,7 @@ Public Class КарточкаTests
                      Нажать(Свва_юнита.Закрыть_кн)
                      Assert.False(Свва_юнита.Visible)
                      ФормА.Left += 8
-                     Мышь(П.PB, "MouseDoubleClick", MouseButtons.Left)
+                     Мышь(П.PB, "MouseDoubleClick")
                      Assert.Equal(ФормА.Left, Свва_юнита.Right)
                  End Sub)
         Finally
@@ -62,7 +62,7 @@ Public Class КарточкаTests
         НаUI(Sub() Нажать(П.КН))
         Assert.True(Ждать(Function() Пик(0) > 0.2))
         НаUI(Sub()
-                 Мышь(П.PB, "MouseDoubleClick", MouseButtons.Left)
+                 Мышь(П.PB, "MouseDoubleClick")
                  Свва_юнита.ЗВ_устрва_табл.CurrentCell = Свва_юнита.ЗВ_устрва_табл("Полн_назв_II", 1)
                  Assert.Equal(ID1, Свва_юнита.ID_ЗВ_устрва_lbl.Text)
                  Нажать(Свва_юнита.ПРИМЕНИТЬ_и_закрыть_кн)
@@ -90,7 +90,7 @@ Public Class КарточкаTests
         Чистый_спектакль()
         Dim П = Добавить_панель()
         НаUI(Sub()
-                 Мышь(П.PB, "MouseDoubleClick", MouseButtons.Left)
+                 Мышь(П.PB, "MouseDoubleClick")
                  ' Без картинки в буфере обмена панели ничего не назначается
                  Clipboard.SetText("текст")
                  Нажать(Свва_юнита.Картинку_из_БО_кн)

@@ -57,7 +57,7 @@ Public MustInherit Class ПанелиTests_База
         Return Объект.GetType().GetMethod(Имя, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Invoke(Объект, Арг)
     End Function
 
-    Protected Shared Sub Мышь(К As Control, Событие As String, Кнопка As MouseButtons, Optional X As Integer = 5, Optional Y As Integer = 5)
+    Protected Shared Sub Мышь(К As Control, Событие As String, Optional Кнопка As MouseButtons = MouseButtons.Left, Optional X As Integer = 5, Optional Y As Integer = 5)
         Вызвать(К, "On" & Событие, New MouseEventArgs(Кнопка, 1, X, Y, 0))
     End Sub
 
@@ -77,6 +77,11 @@ Public MustInherit Class ПанелиTests_База
     ''' <summary>Последний пик канала (0 левый, 1 правый) на подставном устройстве.</summary>
     Protected Shared Function Пик(Устр As Integer, Optional Канал As Integer = 0) As Single
         Return ФормА.devices(Устр).AudioMeterInformation.PeakValues(Канал)
+    End Function
+
+    ''' <summary>Три метки времени панели подряд ("файл НЕ СУЩ" у отсутствующего файла).</summary>
+    Protected Shared Function Время(П As ЗВ_form) As String
+        Return П.Длитть_lbl.Text & " " & П.Позиция_lbl.Text & П.Осталось_lbl.Text
     End Function
 
     Protected Shared Function Состояние(П As ЗВ_form) As PlaybackState
@@ -191,7 +196,7 @@ Public Class ПанелиTests
         File.Delete(НаUI(Function() П1.ППзвук))
         НаUI(Sub()
                  Нажать(ФормА.Пров_сущ_роликов_и_картинок_кн)
-                 Assert.Equal("файл НЕ СУЩ", П1.Длитть_lbl.Text & " " & П1.Позиция_lbl.Text & П1.Осталось_lbl.Text)
+                 Assert.Equal("файл НЕ СУЩ", Время(П1))
                  Assert.Equal(Color.Tomato, П1.age_TT.BackColor)
                  Assert.Contains("Обнаружено  2  несуществующих или неназначенных ЗВ файлов.", ФормА.Tablo.Text)
                  ' Две панели на одном месте
@@ -256,7 +261,7 @@ Public Class ПанелиTests
         НаUI(Sub()
                  Нажать(П.КН)
                  Assert.Equal(PlaybackState.Stopped, Состояние(П))
-                 Assert.Equal("файл НЕ СУЩ", П.Длитть_lbl.Text & " " & П.Позиция_lbl.Text & П.Осталось_lbl.Text)
+                 Assert.Equal("файл НЕ СУЩ", Время(П))
                  Assert.Equal(Color.Tomato, П.КН.ForeColor)
                  Assert.Contains("НЕ существует.", ФормА.Tablo.Text)
              End Sub)
@@ -268,7 +273,7 @@ Public Class ПанелиTests
         Dim П = Панель_со_звуком(2)
         НаUI(Sub() Нажать(П.КН))
         Threading.Thread.Sleep(500)
-        НаUI(Sub() Мышь(П.pauza_кн, "MouseClick", MouseButtons.Left))
+        НаUI(Sub() Мышь(П.pauza_кн, "MouseClick"))
         Dim Позиция = НаUI(Function() П.NApl.audioFile_Reader.Position)
         Threading.Thread.Sleep(300)
         НаUI(Sub()
@@ -276,7 +281,7 @@ Public Class ПанелиTests
                  Assert.Equal("На паузе", CStr(П.pauza_кн.Tag))
                  Assert.Equal(Позиция, П.NApl.audioFile_Reader.Position)
                  Assert.Equal(0, Пик(0))
-                 Мышь(П.pauza_кн, "MouseClick", MouseButtons.Left)
+                 Мышь(П.pauza_кн, "MouseClick")
                  Assert.Equal(PlaybackState.Playing, Состояние(П))
              End Sub)
         Assert.True(Ждать(Function() П.NApl.audioFile_Reader.Position > Позиция AndAlso Пик(0) > 0.2))
@@ -312,20 +317,20 @@ Public Class ПанелиTests
         Assert.True(Ждать(Function() Пик(0, 0) > 0.2 AndAlso Пик(0, 1) > 0.2))
         НаUI(Sub()
                  ' Громкость вверх до упора, баланс влево до упора
-                 Мышь(ФормА.Полз_ГР_кн, "MouseDown", MouseButtons.Left)
+                 Мышь(ФормА.Полз_ГР_кн, "MouseDown")
                  Мышь(ФормА.Полз_ГР_кн, "MouseMove", MouseButtons.Left, 5, -1000)
-                 Мышь(ФормА.Полз_ГР_кн, "MouseUp", MouseButtons.Left)
-                 Мышь(ФормА.Полз_LR_кн, "MouseDown", MouseButtons.Left)
+                 Мышь(ФормА.Полз_ГР_кн, "MouseUp")
+                 Мышь(ФормА.Полз_LR_кн, "MouseDown")
                  Мышь(ФормА.Полз_LR_кн, "MouseMove", MouseButtons.Left, -1000, 5)
-                 Мышь(ФормА.Полз_LR_кн, "MouseUp", MouseButtons.Left)
+                 Мышь(ФормА.Полз_LR_кн, "MouseUp")
                  Assert.Equal({"100", "-100"}, {ФормА.Громк_служ_lbl.Text, ФормА.Пан_служ_lbl.Text})
                  Assert.Equal({"50", "0"}, Split(CStr(П.Tag), "•").Skip(5).Take(2))
              End Sub)
         Assert.True(Ждать(Function() Пик(0, 0) > 0.45 AndAlso Пик(0, 1) = 0))
         ' Двойной клик по лункам возвращает норму панели
         НаUI(Sub()
-                 Мышь(ФормА.Lunka_дв_ГР_pnl, "MouseDoubleClick", MouseButtons.Left)
-                 Мышь(ФормА.Lunka_дв_LR_pnl, "MouseDoubleClick", MouseButtons.Left)
+                 Мышь(ФормА.Lunka_дв_ГР_pnl, "MouseDoubleClick")
+                 Мышь(ФормА.Lunka_дв_LR_pnl, "MouseDoubleClick")
              End Sub)
         Assert.True(Ждать(Function() Math.Abs(Пик(0, 0) - 0.25) < 0.02 AndAlso Math.Abs(Пик(0, 1) - 0.25) < 0.02))
         Остановить_все()
@@ -369,11 +374,11 @@ Public Class ПанелиTests
                  For i = 0 To 2
                      Вводы.Enqueue((i + 1).ToString)
                      Мышь(П(i).Очередь_lbl, "MouseClick", MouseButtons.Right)
-                     Мышь(П(i).Очередь_lbl, "MouseClick", MouseButtons.Left)
+                     Мышь(П(i).Очередь_lbl, "MouseClick")
                      Assert.Equal(Color.FromArgb(192, 0, 0), П(i).Очередь_lbl.BackColor)
                  Next
                  ' Первой панели в карточке: останов за 1 с до конца
-                 Мышь(П(0).PB, "MouseDoubleClick", MouseButtons.Left)
+                 Мышь(П(0).PB, "MouseDoubleClick")
                  Вызвать(Свва_юнита.out_lbl, "OnClick", EventArgs.Empty)
                  Свва_юнита.out_нисп.Text = "1"
                  Нажать(Свва_юнита.ПРИМЕНИТЬ_и_закрыть_кн)
@@ -497,7 +502,7 @@ Public Class ПанелиTests
                  П.Применить_Tag()
                  Assert.Equal("Гром" & vbCrLf & "вдали", П.КН.Text)
                  Assert.Equal({"70", "L     ", "3", "4", "0", "False", "False"}, {П.Норма_громк_lbl.Text, П.pauza_кн.Text, П.inn, П.out, П.Звустр, CStr(П.Способ_запуска_inn), CStr(П.Способ_останов_out)})
-                 Assert.Equal("файл НЕ СУЩ", П.Длитть_lbl.Text & " " & П.Позиция_lbl.Text & П.Осталось_lbl.Text)
+                 Assert.Equal("файл НЕ СУЩ", Время(П))
                  П.Tag = "Гром•••••20•100•0•1•" & ID & "•True•True"
                  П.Применить_Tag()
                  Assert.Equal({"Гром", "20", "   R", "0", "1", ID, "True", "True"}, {П.КН.Text, П.Норма_громк_lbl.Text, П.pauza_кн.Text, П.inn, П.out, П.Звустр, CStr(П.Способ_запуска_inn), CStr(П.Способ_останов_out)})
