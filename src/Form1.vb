@@ -664,9 +664,13 @@ Partial Public Class ФормА
 
         Форвайтон.Разлив()
     End Sub
-    ' Остальные таймеры и метки лицензии: та же проверка (у зарегистрированной копии ППД() их останавливает)
-    Private Sub PP_10_тк(sender As Object, e As EventArgs) Handles PP_10.Tick, ТCТ_ic_10.Tick, ТCТ_ic_wn.Tick, ИЧ_ее_wm.Tick, ИЧ_рв.Tick, ИЧ_is_lbl.Click, ИЧ_is_lbl.TextChanged, ИЧ_рв_lbl.Click, ИЧ_рв_lbl.TextChanged
+    ' Остальные таймеры лицензии: та же проверка (у зарегистрированной копии ППД() их останавливает)
+    Private Sub PP_10_тк(sender As Object, e As EventArgs) Handles PP_10.Tick, ТCТ_ic_10.Tick, ТCТ_ic_wn.Tick, ИЧ_ее_wm.Tick, ИЧ_рв.Tick
         ТCТ_is_10_т()
+    End Sub
+    ' Скрытые метки лицензии: при их смене лицензия проверяется заново, без напоминания
+    Private Sub ИЧ_lbl_изменение(sender As Object, e As EventArgs) Handles ИЧ_is_lbl.Click, ИЧ_is_lbl.TextChanged, ИЧ_рв_lbl.Click, ИЧ_рв_lbl.TextChanged
+        ППД()
     End Sub
 
 #End Region
