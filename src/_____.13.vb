@@ -350,7 +350,8 @@ Partial Public Class ФормА
 
         Dim Новая_TXT_form As New TXT_form
 
-        Новая_TXT_form.Owner = Me
+        ' No Owner: a child panel needs none, and under Mono Dispose then unhooks it from its owner
+        ' by clearing its Parent, so it stayed in PANELL.Controls after Очистить_спектакль.
         Новая_TXT_form.TopLevel = False
 
         ' An empty ID takes the first free number from 1 to 998. It uses two digits below 100 and
