@@ -374,7 +374,7 @@ Partial Public Class ФормА
             HideTABLOs()
             HideTABLOs_Tablo()
             HideTABLOs_Подск()
-            Загрузить_спектакль(ПППуть_ini)
+            Загр_спект_по_конкретному_INI(ПППуть_ini)
         End If
 
         FileClose(ff)
