@@ -277,10 +277,10 @@ Partial Public Class ФормА
             Список_имеющихся_файлов = Directory.GetFiles(Папка_карт_исход_спектакля)
             For НомПутьИмяФайл = 0 To Список_имеющихся_файлов.Count - 1
                 Try
-                    ' List.Contains compares exact strings and ignores Option Compare Text. A Tag
-                    ' path that differs from the Directory.GetFiles result in letter case or
-                    ' separators counts as unused and is removed.
-                    If Список_исп_эл_форм.Contains(Список_имеющихся_файлов(НомПутьИмяФайл)) = False Then
+                    ' Both paths go through GetFullPath, so "\" and "/" match (Mono's GetFiles joins
+                    ' the name with "/"). The comparison is ordinal, so a Tag path that differs from
+                    ' the file in letter case counts as unused and is removed.
+                    If Not Список_исп_эл_форм.Exists(Function(п) String.Equals(Path.GetFullPath(п), Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл)))) Then
                         ' This checkbox alone decides between deleting and moving.
                         If Настр.Удалять_безвозвратно_тчк.Checked = True Then
                             File.Delete(Список_имеющихся_файлов(НомПутьИмяФайл))
@@ -320,7 +320,7 @@ Partial Public Class ФормА
             Список_имеющихся_файлов = Directory.GetFiles(Папка_звуки_исход_спектакля)
             For НомПутьИмяФайл = 0 To Список_имеющихся_файлов.Count - 1
                 Try
-                    If Список_исп_эл_форм.Contains(Список_имеющихся_файлов(НомПутьИмяФайл)) = False Then
+                    If Not Список_исп_эл_форм.Exists(Function(п) String.Equals(Path.GetFullPath(п), Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл)))) Then
                         If Настр.Удалять_безвозвратно_тчк.Checked = True Then
                             File.Delete(Список_имеющихся_файлов(НомПутьИмяФайл))
                             Удалено_звуков += 1
