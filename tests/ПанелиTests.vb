@@ -230,6 +230,18 @@ Public Class ПанелиTests
                  Assert.Contains("Drag-drop в программу допускается только файлы звуков и картинок.", ФормА.Tablo.Text)
                  Assert.Equal(Tag, CStr(П.Tag))
              End Sub)
+        ' Картинка копируется в мКАРТ спектакля и показывается на панели
+        Directory.CreateDirectory(Path.Combine(Хранилище, "мКАРТ спектакля"))
+        Dim Png = Path.Combine(Папка, Имя & ".png")
+        Using Б As New Drawing.Bitmap(20, 10)
+            Б.Save(Png, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Бросить(П, Png)
+        Assert.True(File.Exists(Path.Combine(Хранилище, "мКАРТ спектакля", Имя & ".png")))
+        НаUI(Sub()
+                 Assert.Equal(П.ППкарт, Split(CStr(П.Tag), "•")(3))
+                 Assert.Equal(20, П.PB.BackgroundImage.Width)
+             End Sub)
     End Sub
 
     <Fact>
