@@ -262,7 +262,9 @@ Public Class Шрифты
             If НАЗВ_шрифта_RTB.Text = "" Then
                 НАЗВ_шрифта_RTB.Text = fontFamily.Name
             Else
-                НАЗВ_шрифта_RTB.Text += Chr(13) & fontFamily.Name
+                ' vbLf, not Chr(13): Mono's RichTextBox breaks lines only at LF, so with CR the whole
+                ' list was one line and no font could be picked from it.
+                НАЗВ_шрифта_RTB.Text += vbLf & fontFamily.Name
             End If
         Next
 
@@ -364,8 +366,12 @@ Public Class Шрифты
                 Dim lineLength As Integer = НАЗВ_шрифта_RTB.Lines(lineIndex).Length
 
                 ' Устанавливаем выделение всей строки
+                ' Mono raises SelectionChanged for every selection set here, even an unchanged one,
+                ' which re-entered this method without end; the flag mutes the list's own handler.
+                _suppressSelectionChanged = True
                 НАЗВ_шрифта_RTB.SelectionStart = lineStartIndex
                 НАЗВ_шрифта_RTB.SelectionLength = lineLength
+                _suppressSelectionChanged = False
 
                 ' Получаем название шрифта выделенной строки
                 Dim selectedFont = НАЗВ_шрифта_RTB.SelectionFont.Name
