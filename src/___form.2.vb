@@ -59,8 +59,13 @@ Partial Public Class ЗВ_form
     ''' The sender is this form itself.
     ''' </summary>
     Private Sub ЗВ_form_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Mono raises Load again each time the panel changes parent (binding to a scene moves it
+        ' into the scene's PANELL); that reread the old Tag and lost the new phrase. .NET raises it once.
+        If Загружена Then Exit Sub
+        Загружена = True
         CType(sender, ЗВ_form).ЗВ_form_загрузить()
     End Sub
+    Private Загружена As Boolean
     Public Sub ЗВ_form_загрузить()
 
         ' A Begunok_Img width of 0 shows an empty progress bar.
