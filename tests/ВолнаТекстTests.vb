@@ -9,14 +9,10 @@ Imports System.Reflection
 Public Class ВолнаТекстTests
     Implements IDisposable
 
-    ''' <summary>
-    ''' После теста спектакль очищается: живая TXT панель (её Owner — ФормА) при выходе из процесса роняет
-    ''' финализатор формы под Mono.
-    ''' </summary>
+    ''' <summary>После теста спектакль очищается: TXT панели и включённая правка текста не переходят в другие тесты.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         НаUI(Sub()
                  Вызвать(ФормА, "Очистить_спектакль")
-                 Убрать_закрытые()
              End Sub)
     End Sub
 
@@ -44,20 +40,9 @@ Public Class ВолнаТекстTests
                  Вызвать(ФормА, "Загр_спект_по_конкретному_INI", ini)
                  Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = Волны
                  Настр.Папка_хранения_спектаклей_тб.Text = Хранилище
-                 Убрать_закрытые()
              End Sub)
         Return Папка
     End Function
-
-    ''' <summary>
-    ''' Под Mono закрытая форма с Owner (TXT панель) остаётся в Controls родителя (в .NET Dispose её оттуда
-    ''' убирает): убрать их, как это сделал бы .NET.
-    ''' </summary>
-    Private Shared Sub Убрать_закрытые()
-        For Each Ф In ФормА.PANELL.Controls.OfType(Of Form)().Where(Function(f) f.IsDisposed).ToList()
-            ФормА.PANELL.Controls.Remove(Ф)
-        Next
-    End Sub
 
     ''' <summary>
     ''' Действие, после которого волна перерисовывается фоновой задачей (Load_wave_form). Поток окон
@@ -85,15 +70,6 @@ Public Class ВолнаТекстTests
         Assert.True(Перерисовка(Sub() П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
         Return П
     End Function
-
-    ''' <summary>
-    ''' Под Mono форма при смене родителя (Controls.Add) получает Load ещё раз, в .NET — только первый раз.
-    ''' У уже загруженной панели повторный Load (ЗВ_form_загрузить) снимается, как было бы в .NET.
-    ''' </summary>
-    Private Shared Sub Без_повторной_Load(П As ЗВ_form)
-        Dim Обработчик = [Delegate].CreateDelegate(GetType(EventHandler), П, GetType(ЗВ_form).GetMethod("ЗВ_form_Load", BindingFlags.NonPublic Or BindingFlags.Instance))
-        НаUI(Sub() GetType(Form).GetEvent("Load").RemoveEventHandler(П, Обработчик))
-    End Sub
 
     ''' <summary>Сцена, как её сохранил бы WordPad: RTF, буквы кроме латиницы — \uN?.</summary>
     Private Shared Sub Записать_RTF(Файл As String, Текст As String)
@@ -263,22 +239,24 @@ Public Class ВолнаТекстTests
                  End Sub)
             Assert.True(Ждать(Function() Шрифты.Visible AndAlso Шрифты.НАЗВ_шрифта_RTB.Lines.Length > 1))
             Assert.Equal(New Point(50, 40), НаUI(Function() Шрифты.Location))
-            ' Строка списка шрифтов (кроме первой) задаёт шрифт выделенного текста сцены
+            ' Строка списка шрифтов (здесь последняя) задаёт шрифт выделенного текста сцены; размер его не меняет
             Dim Имя = НаUI(Function()
-                               Dim Л = Шрифты.НАЗВ_шрифта_RTB
-                               Л.Select(Л.GetFirstCharIndexFromLine(1), 0)
-                               Return Л.Lines(1)
+                               Dim Л = Шрифты.НАЗВ_шрифта_RTB, N = Л.Lines.Length - 1
+                               Л.Select(Л.GetFirstCharIndexFromLine(N), 0)
+                               Return Л.Lines(N)
                            End Function)
             НаUI(Sub()
                      Шрифты.РАЗМ_шрифта_lbox.SelectedItem = Шрифты.РАЗМ_шрифта_lbox.Items.Cast(Of Object).First(Function(x) CStr(x) = "20")
                      Шрифты.Размер_шрифта_ПЛЮС_кн.PerformClick()
                  End Sub)
-            Dim Шрифт = НаUI(Function()
-                                 Т.Сцена_RTB.Select(10, 1)
-                                 Return Т.Сцена_RTB.SelectionFont
-                             End Function)
-            Assert.Equal(Имя, Шрифт.Name)
-            Assert.Equal(21.0F, Шрифт.Size)
+            For i = 9 To 12
+                Dim Шрифт = НаUI(Function()
+                                     Т.Сцена_RTB.Select(i, 1)
+                                     Return Т.Сцена_RTB.SelectionFont
+                                 End Function)
+                Assert.Equal(Имя, Шрифт.Name)
+                Assert.Equal(21.0F, Шрифт.Size)
+            Next
             НаUI(Sub()
                      Шрифты.Location = New Point(70, 80)
                      Шрифты.Сохр_настр_кн.PerformClick()
@@ -320,7 +298,6 @@ Public Class ВолнаТекстTests
                  П.Форма_привв = Т
              End Sub)
         Нажать_в_окне(Of Выбор_привязки_к_фразе)(Function(f) f.Да_привязать_кн)
-        Без_повторной_Load(П)
         НаUI(Sub() Событие(П.PB, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
         Assert.Same(Т.PANELL, НаUI(Function() П.Parent))
         Assert.Equal("TXT 01", НаUI(Function() П.Поле_прив))
