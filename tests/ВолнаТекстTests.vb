@@ -147,6 +147,38 @@ Public Class ВолнаТекстTests
     End Sub
 
     <Fact>
+    Sub Доля_маркера_берётся_из_вида_хранится_в_культуре_программы_а_негодная_не_читается()
+        Dim П = Панель_со_звуком("Доли")
+        ' Приближение вдвое и вид к концу звука: клик в начале вида — середина звука
+        Assert.True(Колесо(True))
+        Assert.True(Перерисовка(Sub() ФормА.График_вправо_кн.PerformClick()))
+        Клик_по_волне(0)
+        Assert.Equal(0.5, НаUI(Function() П.Зел_маркер_fraction), 2)
+        Клик_по_волне(0.5)
+        Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
+        ' Русская культура: доля пишется с запятой и читается обратно
+        Dim Файл = Path.Combine(Хранилище, "Доли", "Маркеры", "ЗВ 01.ini")
+        Dim Была = НаUI(Function() Threading.Thread.CurrentThread.CurrentCulture)
+        Try
+            НаUI(Sub()
+                     Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("ru-RU")
+                     ФормА.Сохр_маркер_кн.PerformClick()
+                     П.Зел_маркер_fraction = 0.1
+                     ФормА.Обнов_маркеры_кн.PerformClick()
+                 End Sub)
+        Finally
+            НаUI(Sub() Threading.Thread.CurrentThread.CurrentCulture = Была)
+        End Try
+        Assert.StartsWith("ЗВ 01•0,7", File.ReadAllText(Файл))
+        Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
+        ' Негодная доля в файле: сообщение на табло, маркер прежний
+        File.WriteAllText(Файл, "ЗВ 01•середина" & vbCrLf)
+        НаUI(Sub() ФормА.Обнов_маркеры_кн.PerformClick())
+        Assert.Contains("Ошибка обновления позиции зелёного маркера", НаUI(Function() ФормА.Tablo.Text))
+        Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
+    End Sub
+
+    <Fact>
     Sub Добавленная_TXT_панель_берёт_RTF_своей_сцены_и_включает_правку_текста()
         Dim Папка = Загрузить("Текст")
         Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Быть или не быть")
