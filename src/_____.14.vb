@@ -329,9 +329,11 @@ Partial Public Class ФормА
         End If
 
         ' The path is quoted so that folders containing spaces reach the editor as one argument.
+        ' The editor is another program, so under Mono the "\" of the path becomes "/" for it
+        ' (MONO_IOMAP serves only this program's own file access); on Windows nothing changes.
         Dim startInfo As New ProcessStartInfo With {
             .FileName = Путь_к_Аудио_РЕД,
-            .Arguments = $"""{Путь_к_Врем_Звук_фалу}""",
+            .Arguments = $"""{Путь_к_Врем_Звук_фалу.Replace("\"c, IO.Path.DirectorySeparatorChar)}""",
             .UseShellExecute = True,
             .WorkingDirectory = IO.Path.GetDirectoryName(Пут_Звук_фал_своств_панели)
         }
