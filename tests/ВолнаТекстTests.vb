@@ -17,12 +17,12 @@ Public Class ВолнаТекстTests
     End Sub
 
     ''' <summary>Закрытый метод программы (обработчик, загрузка после диалога).</summary>
-    Private Shared Function Вызвать(obj As Object, Имя As String, ParamArray args As Object()) As Object
+    Friend Shared Function Вызвать(obj As Object, Имя As String, ParamArray args As Object()) As Object
         Return obj.GetType().GetMethod(Имя, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).Invoke(obj, args)
     End Function
 
     ''' <summary>Настоящее событие элемента (OnMouseClick, OnMouseWheel ...).</summary>
-    Private Shared Sub Событие(Элемент As Control, Имя As String, e As EventArgs)
+    Friend Shared Sub Событие(Элемент As Control, Имя As String, e As EventArgs)
         GetType(Control).GetMethod(Имя, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Элемент, {e})
     End Sub
 
@@ -49,7 +49,7 @@ Public Class ВолнаТекстTests
     ''' держится, пока задача не сменит waveBmp и не зальёт картинку: иначе он рисует картинку, которую
     ''' задача в это время освобождает, и Mono падает (см. отчёт).
     ''' </summary>
-    Private Shared Function Перерисовка(Действие As Action) As Boolean
+    Friend Shared Function Перерисовка(Действие As Action) As Boolean
         Return НаUI(Function()
                         Dim Было = ФормА.waveBmp, С = Date.Now
                         Действие()
@@ -62,7 +62,7 @@ Public Class ВолнаТекстTests
     End Function
 
     ''' <summary>Спектакль с одной ЗВ панелью «ЗВ 01» на звуке a.wav; панель активна, волна нарисована.</summary>
-    Private Shared Function Панель_со_звуком(Имя As String) As ЗВ_form
+    Friend Shared Function Панель_со_звуком(Имя As String) As ЗВ_form
         Программа.Запустить()
         Записать_WAV(Path.Combine(Хранилище, Имя, "ЗВУКИ спектакля", "a.wav"), 2)
         Загрузить(Имя, "Назв=ЗВ 01", "Tag=Звук••••a.wav•50•0•2•6", "TT=24", "LL=104", "••••••••••••••••")
