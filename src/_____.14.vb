@@ -574,15 +574,18 @@ Partial Public Class ФормА
 
 
     ''' <summary>
-    ''' The waveform is drawn on a thread-pool task. An exception inside it is stored in the Task
-    ''' and never reaches the caller.
+    ''' The waveform is drawn from a thread-pool task, after the caller returns. An exception inside
+    ''' it is stored in the Task and never reaches the caller.
     ''' </summary>
     Public Sub Load_wave_form(ByVal ППзвук As String)
 
         ' Запускаем метод Нарисовать_ЗВ_волну в отдельном потоке Task.Factory
+        ' The drawing itself runs on the form's thread (Invoke): it replaces and disposes the
+        ' picture of ЗВ_волна_PB, which the form's thread may be painting at the same moment
+        ' (under Mono that corrupted the heap and killed the program).
         Task.Factory.StartNew(Sub()
 
-                                  Нарисовать_ЗВ_волну(ППзвук)
+                                  Me.Invoke(Sub() Нарисовать_ЗВ_волну(ППзвук))
 
                               End Sub)
 
