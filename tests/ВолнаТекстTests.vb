@@ -44,21 +44,11 @@ Public Class ВолнаТекстTests
         Return Папка
     End Function
 
-    ''' <summary>
-    ''' Действие, после которого волна перерисовывается фоновой задачей (Load_wave_form). Поток окон
-    ''' держится, пока задача не сменит waveBmp и не зальёт картинку: иначе он рисует картинку, которую
-    ''' задача в это время освобождает, и Mono падает (см. отчёт).
-    ''' </summary>
+    ''' <summary>Действие, после которого волна перерисовывается (Load_wave_form): ждать новую waveBmp.</summary>
     Friend Shared Function Перерисовка(Действие As Action) As Boolean
-        Return НаUI(Function()
-                        Dim Было = ФормА.waveBmp, С = Date.Now
-                        Действие()
-                        Do Until ФормА.waveBmp IsNot Было OrElse (Date.Now - С).TotalSeconds > 5
-                            Threading.Thread.Sleep(10)
-                        Loop
-                        Threading.Thread.Sleep(100)
-                        Return ФормА.waveBmp IsNot Было
-                    End Function)
+        Dim Было = НаUI(Function() ФормА.waveBmp)
+        НаUI(Действие)
+        Return Ждать(Function() ФормА.waveBmp IsNot Было)
     End Function
 
     ''' <summary>Спектакль с одной ЗВ панелью «ЗВ 01» на звуке a.wav; панель активна, волна нарисована.</summary>
@@ -340,10 +330,8 @@ Public Class ВолнаТекстTests
                              Return {Т.Сцена_RTB.SelectionFont.Bold, Т.Сцена_RTB.SelectionColor.ToArgb() = ФормА.Цв_метки_звука_кн.ForeColor.ToArgb()}
                          End Function)
         Assert.Equal({True, True}, Фраза)
-        НаUI(Sub()
-                 П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-                 Свва_юнита.Отвязать()
-             End Sub)
+        Assert.True(Перерисовка(Sub() П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
+        НаUI(Sub() Свва_юнита.Отвязать())
         Assert.Same(НаUI(Function() ФормА.PANELL), НаUI(Function() П.Parent))
         Assert.Equal("", НаUI(Function() П.Поле_прив))
         Assert.Equal("", НаUI(Function() Split(CStr(П.Tag), "•")(1)))
