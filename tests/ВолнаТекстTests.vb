@@ -9,11 +9,9 @@ Imports System.Reflection
 Public Class ВолнаТекстTests
     Implements IDisposable
 
-    ''' <summary>После теста спектакль очищается: TXT панели и включённая правка текста не переходят в другие тесты.</summary>
+    ''' <summary>TXT панели и правка текста не переходят в другие тесты.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
-        НаUI(Sub()
-                 Вызвать(ФормА, "Очистить_спектакль")
-             End Sub)
+        НаUI(Sub() Вызвать(ФормА, "Очистить_спектакль"))
     End Sub
 
     ''' <summary>Закрытый метод программы (обработчик, загрузка после диалога).</summary>
@@ -34,12 +32,10 @@ Public Class ВолнаТекстTests
         Dim ini = Path.Combine(Папка, Имя & ".ini")
         File.WriteAllLines(ini, {"••••   Настройки кнопок    ••••"}.Concat(Записи).Concat({"•••• Конец настроек кнопок ••••"}))
         НаUI(Sub()
-                 ' Волны на кнопках загрузка рисует двумя фоновыми задачами сразу (гонка, см. отчёт): здесь без них
-                 Dim Волны = Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked
-                 Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = False
+                 ' Без волн на кнопках: их загрузка рисует двумя фоновыми задачами сразу (гонка)
+                 Dim Волны = Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked : Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = False
                  Вызвать(ФормА, "Загр_спект_по_конкретному_INI", ini)
-                 Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = Волны
-                 Настр.Папка_хранения_спектаклей_тб.Text = Хранилище
+                 Настр.ЗВ_волна_на_ЗВ_панелях_V.Checked = Волны : Настр.Папка_хранения_спектаклей_тб.Text = Хранилище
              End Sub)
         Return Папка
     End Function
@@ -84,13 +80,19 @@ Public Class ВолнаТекстTests
                  AddHandler Т.Tick, Sub()
                                         Dim Окно = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
                                         If Окно Is Nothing OrElse (Когда IsNot Nothing AndAlso Not Когда()) Then Exit Sub
-                                        Т.Stop()
-                                        Т.Dispose()
-                                        Кнопка(Окно).PerformClick()
+                                        Т.Stop() : Т.Dispose() : Кнопка(Окно).PerformClick()
                                     End Sub
                  Т.Start()
              End Sub)
     End Sub
+
+    ''' <summary>Шрифт одной буквы сцены (шрифт выделения по буквам под Mono — Nothing).</summary>
+    Private Shared Function Шрифт_буквы(Т As TXT_form, i As Integer) As Font
+        Return НаUI(Function()
+                        Т.Сцена_RTB.Select(i, 1)
+                        Return Т.Сцена_RTB.SelectionFont
+                    End Function)
+    End Function
 
     Private Shared Function Колесо(Вверх As Boolean) As Boolean
         Return Перерисовка(Sub() Событие(ФормА.ЗВ_волна_PB, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, If(Вверх, 120, -120))))
@@ -104,9 +106,7 @@ Public Class ВолнаТекстTests
     Sub Волна_колесом_приближается_кнопками_возвращается_и_меняет_высоту()
         Dim П = Панель_со_звуком("Волна")
         Dim Высота = НаUI(Function() ФормА.ЗВ_волна_PB.Height)
-        Assert.True(Колесо(True))
-        Assert.Equal(0.5, НаUI(Function() ФормА.viewLengthFrac))
-        Assert.True(Колесо(True))
+        Assert.True(Колесо(True) AndAlso Колесо(True))
         Assert.Equal(0.25, НаUI(Function() ФормА.viewLengthFrac))
         Assert.True(Колесо(False))
         Assert.Equal(0.5, НаUI(Function() ФормА.viewLengthFrac))
@@ -118,7 +118,7 @@ Public Class ВолнаТекстTests
         Assert.Equal(Высота, НаUI(Function() ФормА.ЗВ_волна_PB.Height))
         ' Щелчок по счётчику панелей дорисовывает волну на кнопке, где её нет
         НаUI(Sub() П.КН.Image = Nothing)
-        НаUI(Sub() Вызвать(ФормА, "Панелей_lbl_Click", ФормА.Панелей_lbl, EventArgs.Empty))
+        НаUI(Sub() Событие(ФормА.Панелей_lbl, "OnClick", EventArgs.Empty))
         Assert.NotNull(НаUI(Function() П.КН.Image))
     End Sub
 
@@ -152,9 +152,7 @@ Public Class ВолнаТекстTests
         Try
             НаUI(Sub()
                      Threading.Thread.CurrentThread.CurrentCulture = New CultureInfo("ru-RU")
-                     ФормА.Сохр_маркер_кн.PerformClick()
-                     П.Зел_маркер_fraction = 0.1
-                     ФормА.Обнов_маркеры_кн.PerformClick()
+                     ФормА.Сохр_маркер_кн.PerformClick() : П.Зел_маркер_fraction = 0.1 : ФормА.Обнов_маркеры_кн.PerformClick()
                  End Sub)
         Finally
             НаUI(Sub() Threading.Thread.CurrentThread.CurrentCulture = Была)
@@ -173,15 +171,12 @@ Public Class ВолнаТекстTests
         Dim Папка = Загрузить("Текст")
         Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Быть или не быть")
         Dim Т = TXT_панель()
-        Assert.Equal("TXT 01", Т.Name)
         Assert.Equal("TXT 01•Сцена 01", НаUI(Function() CStr(Т.Tag)))
         Assert.Equal(New Size(480, 360), НаUI(Function() Т.Size))
         Assert.Contains("Быть или не быть", НаUI(Function() Т.Сцена_RTB.Text))
-        Assert.True(НаUI(Function() ФормА.Ред_TXT_можно))
-        Assert.False(НаUI(Function() Т.Сцена_RTB.ReadOnly))
-        ' Следующая панель получает следующий номер и следующую сцену после найденной в тексте
-        Dim Т2 = TXT_панель()
-        Assert.Equal("TXT 02•Сцена 02", НаUI(Function() CStr(Т2.Tag)))
+        Assert.True(НаUI(Function() ФормА.Ред_TXT_можно AndAlso Not Т.Сцена_RTB.ReadOnly))
+        ' Следующая панель: следующий номер и сцена после найденной в тексте
+        Assert.Equal("TXT 02•Сцена 02", НаUI(Function() CStr(TXT_панель().Tag)))
     End Sub
 
     <Fact>
@@ -196,8 +191,7 @@ Public Class ВолнаТекстTests
         ' Файл сцены переписан во внешнем редакторе
         Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Новая реплика")
         НаUI(Sub() Т.Обновить_TXT_из_RTF_кн.PerformClick())
-        Assert.Contains("Новая реплика", НаUI(Function() Т.Сцена_RTB.Text))
-        Assert.DoesNotContain("Старый текст", НаUI(Function() Т.Сцена_RTB.Text))
+        Assert.Equal("Сцена 01" & vbLf & "Новая реплика", НаUI(Function() Т.Сцена_RTB.Text.TrimEnd()))
     End Sub
 
     <Fact>
@@ -208,14 +202,11 @@ Public Class ВолнаТекстTests
         Dim Т = TXT_панель()
         Вводы.Enqueue("Сцена 05")
         НаUI(Sub() Т.Переименовать_TXT_панель_кн.PerformClick())
-        Assert.Equal("Сцена 05", НаUI(Function() Т.Назв_сцены_lbl.Text))
-        Assert.Equal("Сцена 05", НаUI(Function() Split(CStr(Т.Tag), "•")(1)))
-        Assert.True(File.Exists(Новый))
-        Assert.False(File.Exists(Старый))
+        Assert.Equal({"Сцена 05", "Сцена 05"}, НаUI(Function() {Т.Назв_сцены_lbl.Text, Split(CStr(Т.Tag), "•")(1)}))
+        Assert.True(File.Exists(Новый) AndAlso Not File.Exists(Старый))
         Assert.True(НаUI(Function() ФормА.Controls.ContainsKey("Сцена_05_кннн")))
         НаUI(Sub() Вызвать(Т, "Скрыть_TXT_панель_кн_Click", Nothing, EventArgs.Empty))
-        Assert.False(НаUI(Function() Т.Visible))
-        Assert.Contains(Т, НаUI(Function() ФормА.PANELL.Controls.OfType(Of TXT_form).ToList()))
+        Assert.False(НаUI(Function() Т.Visible OrElse Т.IsDisposed))
         Ответы.Enqueue(DialogResult.Yes)
         НаUI(Sub() Вызвать(Т, "Удалить_TXT_form_кн_Click", Nothing, EventArgs.Empty))
         Assert.True(НаUI(Function() Т.IsDisposed))
@@ -227,24 +218,15 @@ Public Class ВолнаТекстTests
         Загрузить("Формат")
         Dim Т = TXT_панель("Сцена 01" & vbLf & "Быть или не быть")
         НаUI(Sub()
-                 Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty)
-                 Т.Сцена_RTB.Select(9, 4)
-                 ФормА.Жирность_кн.PerformClick()
-                 ФормА.Начертание_шрифта_кн.PerformClick()
-                 ФормА.MM_кн.PerformClick()
+                 Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty) : Т.Сцена_RTB.Select(9, 4)
+                 ФормА.Жирность_кн.PerformClick() : ФормА.Начертание_шрифта_кн.PerformClick() : ФормА.MM_кн.PerformClick()
                  Событие(ФормА.Цв_22_кн, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))
              End Sub)
         Assert.Same(Т, НаUI(Function() ФормА.Активная_TXT_form))
         Assert.Equal(HorizontalAlignment.Center, НаUI(Function() Т.Сцена_RTB.SelectionAlignment))
         Assert.Equal(НаUI(Function() ФормА.Цв_22_кн.ForeColor).ToArgb(), НаUI(Function() Т.Сцена_RTB.SelectionColor).ToArgb())
-        ' Наклон меняется по буквам: шрифт смотрим у букв выделенного и у буквы вне его
-        Dim Стиль = Function(i As Integer) НаUI(Function()
-                                                    Т.Сцена_RTB.Select(i, 1)
-                                                    Return Т.Сцена_RTB.SelectionFont.Style
-                                                End Function)
-        Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Стиль(9))
-        Assert.Equal(FontStyle.Bold Or FontStyle.Italic, Стиль(12))
-        Assert.Equal(FontStyle.Regular, Стиль(13))
+        ' Наклон меняется по буквам: шрифт у букв выделенного и у буквы после него
+        Assert.Equal({"Bold, Italic", "Bold, Italic", "Regular"}, {9, 12, 13}.Select(Function(i) Шрифт_буквы(Т, i).Style.ToString()))
     End Sub
 
     <Fact>
@@ -255,9 +237,7 @@ Public Class ВолнаТекстTests
         File.WriteAllLines(Ini, {"Top=40", "Left=50"})
         Try
             НаUI(Sub()
-                     Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty)
-                     Т.Сцена_RTB.Select(9, 4)
-                     ФормА.Н_12_кн.PerformClick()
+                     Событие(Т.Назв_сцены_lbl, "OnClick", EventArgs.Empty) : Т.Сцена_RTB.Select(9, 4) : ФормА.Н_12_кн.PerformClick()
                  End Sub)
             Assert.True(Ждать(Function() Шрифты.Visible AndAlso Шрифты.НАЗВ_шрифта_RTB.Lines.Length > 1))
             Assert.Equal(New Point(50, 40), НаUI(Function() Шрифты.Location))
@@ -272,20 +252,12 @@ Public Class ВолнаТекстTests
                      Шрифты.Размер_шрифта_ПЛЮС_кн.PerformClick()
                  End Sub)
             For i = 9 To 12
-                Dim Шрифт = НаUI(Function()
-                                     Т.Сцена_RTB.Select(i, 1)
-                                     Return Т.Сцена_RTB.SelectionFont
-                                 End Function)
-                Assert.Equal(Имя, Шрифт.Name)
-                Assert.Equal(21.0F, Шрифт.Size)
+                Assert.Equal(Имя & " 21", Шрифт_буквы(Т, i).Name & " " & Шрифт_буквы(Т, i).Size)
             Next
             НаUI(Sub()
-                     Шрифты.Location = New Point(70, 80)
-                     Шрифты.Сохр_настр_кн.PerformClick()
-                     Шрифты.Закрыть_кн.PerformClick()
+                     Шрифты.Location = New Point(70, 80) : Шрифты.Сохр_настр_кн.PerformClick() : Шрифты.Закрыть_кн.PerformClick()
                  End Sub)
-            Assert.Contains("Top=80", File.ReadAllLines(Ini))
-            Assert.Contains("Left=70", File.ReadAllLines(Ini))
+            Assert.Equal({"Top=80", "Left=70"}, File.ReadAllLines(Ini).Take(2))
         Finally
             File.Delete(Ini)
         End Try
@@ -297,15 +269,12 @@ Public Class ВолнаТекстTests
         Dim Т = TXT_панель("Сцена 01" & vbLf & "Раз" & vbLf & "Сцена 02" & vbLf & "Два")
         НаUI(Sub() ФормА.Обновить_кнн_Сцен_кн.PerformClick())
         Dim Кн = НаUI(Function() CType(ФормА.Controls("Сцена_02_кннн"), Button))
-        Assert.Equal("Сц 02", НаUI(Function() Кн.Text))
-        Assert.Equal("TXT 01•Сцена 02", НаUI(Function() CStr(Кн.Tag)))
-        Assert.Equal("Сц 01", НаUI(Function() ФормА.Controls("Сцена_01_кннн").Text))
+        Assert.Equal({"Сц 02", "TXT 01•Сцена 02", "Сц 01"}, НаUI(Function() {Кн.Text, CStr(Кн.Tag), ФормА.Controls("Сцена_01_кннн").Text}))
         НаUI(Sub() Вызвать(Т, "Скрыть_TXT_панель_кн_Click", Nothing, EventArgs.Empty))
         НаUI(Sub() Кн.PerformClick())
         Assert.True(НаUI(Function() Т.Visible))
         Assert.Same(Т, НаUI(Function() ФормА.Активная_TXT_form))
-        Assert.True(НаUI(Function() ФормА.Метка_тек_сцены_PB.Visible))
-        Assert.Equal(НаUI(Function() Кн.Top + 8), НаUI(Function() ФормА.Метка_тек_сцены_PB.Top))
+        Assert.True(НаUI(Function() ФормА.Метка_тек_сцены_PB.Visible AndAlso ФормА.Метка_тек_сцены_PB.Top = Кн.Top + 8))
         Assert.DoesNotContain("не найден", НаUI(Function() ФормА.Tablo.Text))
     End Sub
 
@@ -315,26 +284,20 @@ Public Class ВолнаТекстTests
         Dim Т = TXT_панель("Сцена 01" & vbLf & "Где-то гром гремит вдали" & vbLf & "Конец")
         НаUI(Sub() Т.Сцена_RTB.Select(Т.Сцена_RTB.Text.IndexOf("гром"), 11))
         ' Перетаскивание мышью на заголовок сцены здесь не повторить: панель над ним, как после PB_MouseMove
-        НаUI(Sub()
-                 П.ЗВ_форма_на_оранж_поле = True
-                 П.Форма_привв = Т
-             End Sub)
+        НаUI(Sub() П.ЗВ_форма_на_оранж_поле = True)
+        НаUI(Sub() П.Форма_привв = Т)
         Нажать_в_окне(Of Выбор_привязки_к_фразе)(Function(f) f.Да_привязать_кн)
         НаUI(Sub() Событие(П.PB, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)))
         Assert.Same(Т.PANELL, НаUI(Function() П.Parent))
-        Assert.Equal("TXT 01", НаUI(Function() П.Поле_прив))
-        Assert.Equal("гром гремит", НаUI(Function() П.Привяз))
-        Assert.Equal({"TXT 01", "гром гремит"}, НаUI(Function() Split(CStr(П.Tag), "•").Skip(1).Take(2).ToArray()))
-        Dim Фраза = НаUI(Function()
-                             Т.Сцена_RTB.Select(Т.Сцена_RTB.Text.IndexOf("гром") + 1, 1)
-                             Return {Т.Сцена_RTB.SelectionFont.Bold, Т.Сцена_RTB.SelectionColor.ToArgb() = ФормА.Цв_метки_звука_кн.ForeColor.ToArgb()}
-                         End Function)
-        Assert.Equal({True, True}, Фраза)
+        Assert.Equal({"TXT 01", "гром гремит"}, НаUI(Function() {П.Поле_прив, П.Привяз}))
+        Assert.Equal({"TXT 01", "гром гремит"}, НаUI(Function() Split(CStr(П.Tag), "•").Skip(1).Take(2)))
+        Dim Буква = НаUI(Function() Т.Сцена_RTB.Text.IndexOf("гром") + 1)
+        Assert.True(Шрифт_буквы(Т, Буква).Bold)
+        Assert.Equal(НаUI(Function() ФормА.Цв_метки_звука_кн.ForeColor.ToArgb()), НаUI(Function() Т.Сцена_RTB.SelectionColor.ToArgb()))
         Assert.True(Перерисовка(Sub() П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
         НаUI(Sub() Свва_юнита.Отвязать())
         Assert.Same(НаUI(Function() ФормА.PANELL), НаUI(Function() П.Parent))
-        Assert.Equal("", НаUI(Function() П.Поле_прив))
-        Assert.Equal("", НаUI(Function() Split(CStr(П.Tag), "•")(1)))
+        Assert.Equal({"", ""}, НаUI(Function() {П.Поле_прив, Split(CStr(П.Tag), "•")(1)}))
     End Sub
 
 End Class

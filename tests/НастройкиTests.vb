@@ -22,8 +22,7 @@ Public Class НастройкиTests
         Finally
             File.WriteAllLines(Ini, Было)
             НаUI(Sub()
-                     Настр.Visible = False
-                     Настр.Обновить_настр_окна_настр()
+                     Настр.Visible = False : Настр.Обновить_настр_окна_настр()
                  End Sub)
         End Try
     End Sub
@@ -33,19 +32,16 @@ Public Class НастройкиTests
         Программа.Запустить()
         Try
             НаUI(Sub() ФормА.Ред_можно_кн.PerformClick())
-            Assert.False(НаUI(Function() ФормА.Ред_можно))
+            Dim Правка = Function() НаUI(Function() {ФормА.Ред_можно, ФормА.Добавить_ЗВ_панель_кн.Enabled, ФормА.Загрузить_спектакль_кн.Enabled,
+                ФормА.Создать_новый_спектакль_кн.Enabled, ФормА.Очистить_спектакль_кн.Enabled, ФормА.Открыть_в_аудио_ред_1_кн.Enabled})
+            Assert.Equal({False, False, False, False, False, False}, Правка())
             Assert.Equal(Color.FromArgb(72, 104, 96), НаUI(Function() ФормА.Top_lbl.BackColor))
-            Assert.Equal({False, False, False, False, False}, НаUI(Function() {ФормА.Добавить_ЗВ_панель_кн.Enabled, ФормА.Загрузить_спектакль_кн.Enabled,
-                ФормА.Создать_новый_спектакль_кн.Enabled, ФормА.Очистить_спектакль_кн.Enabled, ФормА.Открыть_в_аудио_ред_1_кн.Enabled}))
             НаUI(Sub() ФормА.Ред_можно_кн.PerformClick())
-            Assert.True(НаUI(Function() ФормА.Ред_можно))
+            Assert.Equal({True, True, True, True, True, True}, Правка())
             Assert.Equal(Color.Brown, НаUI(Function() ФормА.Top_lbl.BackColor))
-            Assert.Equal({True, True, True, True}, НаUI(Function() {ФормА.Добавить_ЗВ_панель_кн.Enabled, ФормА.Загрузить_спектакль_кн.Enabled,
-                ФормА.Создать_новый_спектакль_кн.Enabled, ФормА.Очистить_спектакль_кн.Enabled}))
         Finally
             НаUI(Sub()
-                     ФормА.Ред_можно = True
-                     ФормА.Ред_можно_нельзя()
+                     ФормА.Ред_можно = True : ФормА.Ред_можно_нельзя()
                  End Sub)
         End Try
     End Sub
@@ -62,7 +58,7 @@ Public Class НастройкиTests
         Assert.True(НаUI(Function() ФормА.CPU_RAM_pnl.Visible AndAlso ФормА.CPU_RAM_тмр.Enabled))
         ' Таймер (250 мс) пишет память процесса в Мб и загрузку ЦП (заменитель счётчика) в процентах
         Assert.True(Ждать(Function() ФормА.RAM_Mb_lbl.Text.EndsWith(" Mb"), 3000))
-        Assert.True(CInt(НаUI(Function() ФормА.RAM_Mb_lbl.Text).Split(" "c)(0)) > 0)
+        Assert.InRange(CInt(НаUI(Function() ФормА.RAM_Mb_lbl.Text).Split(" "c)(0)), 1, 100000)
         Assert.InRange(CInt(НаUI(Function() ФормА.CPU_проц_lbl.Text)), 0, 100)
         НаUI(Sub() ФормА.Освободить_память_кн.PerformClick())
         НаUI(Sub() Часы())
@@ -108,23 +104,16 @@ Public Class НастройкиTests
                 НаUI(Sub() ФормА.Настр_окно_кн.PerformClick())
                 Assert.True(НаUI(Function() Настр.Visible))
                 НаUI(Sub()
-                         Настр.Пауза_V.Checked = False
-                         Настр.ПП_ехе_аудио_ред_2_тб.Text = "/bin/true"
-                         Настр.Сохр_настр_кн.PerformClick()
+                         Настр.Пауза_V.Checked = False : Настр.ПП_ехе_аудио_ред_2_тб.Text = "/bin/true" : Настр.Сохр_настр_кн.PerformClick()
                      End Sub)
                 Dim Строки = File.ReadAllLines(Ini)
-                Assert.Contains("Пауза_V=False", Строки)
-                Assert.Contains("ПП_ехе_аудио_ред_2_тб=/bin/true", Строки)
-                Assert.Contains("Папка_хранения_спектаклей_тб=" & Хранилище, Строки)
+                Assert.Empty({"Пауза_V=False", "ПП_ехе_аудио_ред_2_тб=/bin/true", "Папка_хранения_спектаклей_тб=" & Хранилище}.Except(Строки))
                 ' Файл дописан до конца (строка устройства посередине не оборвала запись)
-                Assert.Contains(Строки, Function(l) l.StartsWith("Оставлять_зел_заливку_при_ост_ролика_V="))
+                Assert.StartsWith("Оставлять_зел_заливку_при_ост_ролика_V=", Строки.Last())
                 НаUI(Sub()
-                         Настр.Пауза_V.Checked = True
-                         Настр.ПП_ехе_аудио_ред_2_тб.Text = ""
-                         Настр.Обнов_настр_кн.PerformClick()
+                         Настр.Пауза_V.Checked = True : Настр.ПП_ехе_аудио_ред_2_тб.Text = "" : Настр.Обнов_настр_кн.PerformClick()
                      End Sub)
-                Assert.False(НаUI(Function() Настр.Пауза_V.Checked))
-                Assert.Equal("/bin/true", НаUI(Function() Настр.ПП_ехе_аудио_ред_2_тб.Text))
+                Assert.Equal("False /bin/true", НаUI(Function() Настр.Пауза_V.Checked & " " & Настр.ПП_ехе_аудио_ред_2_тб.Text))
                 НаUI(Sub() Элемент(Of Button)(Настр, "Закрыть_кн").PerformClick())
                 Assert.False(НаUI(Function() Настр.Visible))
             End Sub)
@@ -142,11 +131,9 @@ Public Class НастройкиTests
                 НаUI(Sub() Настр.Сохр_настр_кн.PerformClick())
                 Assert.Contains("Цв_33_кн=#0C2238", File.ReadAllLines(Application.StartupPath & "\Настр.ini"))
                 НаUI(Sub()
-                         Настр.Цв_33_кн.ForeColor = Color.White
-                         Настр.Обнов_настр_кн.PerformClick()
+                         Настр.Цв_33_кн.ForeColor = Color.White : Настр.Обнов_настр_кн.PerformClick()
                      End Sub)
-                Assert.Equal(Цвет.ToArgb(), НаUI(Function() Настр.Цв_33_кн.ForeColor.ToArgb()))
-                Assert.Equal(Цвет.ToArgb(), НаUI(Function() ФормА.Цв_33_кн.ForeColor.ToArgb()))
+                Assert.Equal({Цвет.ToArgb(), Цвет.ToArgb()}, НаUI(Function() {Настр.Цв_33_кн.ForeColor.ToArgb(), ФормА.Цв_33_кн.ForeColor.ToArgb()}))
             End Sub)
     End Sub
 
@@ -185,8 +172,7 @@ Public Class НастройкиTests
         НаUI(Sub() Элемент(Of TextBox)(Registr_Frm, "ЭлПочта_ТБ").Text = "ivan@mail.example")
         Assert.True(НаUI(Function() Отправить.Enabled))
         НаUI(Sub()
-                 Registr_Frm.Close()
-                 About.Close()
+                 Registr_Frm.Close() : About.Close()
              End Sub)
     End Sub
 
@@ -195,9 +181,7 @@ Public Class НастройкиTests
         С_Настр_ini(
             Sub()
                 НаUI(Sub()
-                         Настр.Visible = False
-                         Настр.Старт_I_V.Checked = True
-                         ФормА.Цв_22_кн.ForeColor = Color.White
+                         Настр.Visible = False : Настр.Старт_I_V.Checked = True : ФормА.Цв_22_кн.ForeColor = Color.White
                      End Sub)
                 File.WriteAllLines(Application.StartupPath & "\Настр.ini", {
                     "Папка_хранения_спектаклей_тб=" & Хранилище,
@@ -213,8 +197,7 @@ Public Class НастройкиTests
                 Assert.Equal("/opt/ред", НаUI(Function() Настр.ПП_ехе_аудио_ред_1_тб.Text))
                 Assert.Equal(Color.FromArgb(&H10, &H20, &H30).ToArgb(), НаUI(Function() Настр.Цв_22_кн.ForeColor.ToArgb()))
                 ' После негодного Top: остальное не прочитано, цвета в ФормА не перенесены
-                Assert.True(НаUI(Function() Настр.Старт_I_V.Checked))
-                Assert.Equal(Color.White.ToArgb(), НаUI(Function() ФормА.Цв_22_кн.ForeColor.ToArgb()))
+                Assert.True(НаUI(Function() Настр.Старт_I_V.Checked AndAlso ФормА.Цв_22_кн.ForeColor = Color.White))
             End Sub)
     End Sub
 
