@@ -94,6 +94,12 @@ Public Class ВолнаТекстTests
                     End Function)
     End Function
 
+    ''' <summary>Табло сразу после нажатия (таймеры других тестов, например Обнов_маркеры_тмр, его прячут).</summary>
+    Private Shared Function Табло_после(Кнопка As Button) As String
+        Кнопка.PerformClick()
+        Return ФормА.Tablo.Text
+    End Function
+
     Private Shared Function Колесо(Вверх As Boolean) As Boolean
         Return Перерисовка(Sub() Событие(ФормА.ЗВ_волна_PB, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, If(Вверх, 120, -120))))
     End Function
@@ -161,8 +167,7 @@ Public Class ВолнаТекстTests
         Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
         ' Негодная доля в файле: сообщение на табло, маркер прежний
         File.WriteAllText(Файл, "ЗВ 01•середина" & vbCrLf)
-        НаUI(Sub() ФормА.Обнов_маркеры_кн.PerformClick())
-        Assert.Contains("Ошибка обновления позиции зелёного маркера", НаUI(Function() ФормА.Tablo.Text))
+        Assert.Contains("Ошибка обновления позиции зелёного маркера", НаUI(Function() Табло_после(ФормА.Обнов_маркеры_кн)))
         Assert.Equal(0.75, НаUI(Function() П.Зел_маркер_fraction), 2)
     End Sub
 
@@ -186,8 +191,7 @@ Public Class ВолнаТекстTests
         ' Без карандаша над сценами файл во внешнем редакторе не открывается
         НаUI(Sub() ФормА.Ред_TXT_кн.PerformClick())
         Assert.True(НаUI(Function() Т.Сцена_RTB.ReadOnly))
-        НаUI(Sub() Т.Редактировать_файл_RTF_кн.PerformClick())
-        Assert.Contains("карандашик", НаUI(Function() ФормА.Tablo.Text))
+        Assert.Contains("карандашик", НаUI(Function() Табло_после(Т.Редактировать_файл_RTF_кн)))
         ' Файл сцены переписан во внешнем редакторе
         Записать_RTF(Path.Combine(Папка, "Сцены", "Сцена 01.rtf"), "Сцена 01" & vbLf & "Новая реплика")
         НаUI(Sub() Т.Обновить_TXT_из_RTF_кн.PerformClick())
