@@ -73,13 +73,17 @@ Public Class ВолнаТекстTests
         Return Т
     End Function
 
-    ''' <summary>Модальное окно программы (не MessageBox): нажать его кнопку, когда оно откроется (и Когда() истинно).</summary>
+    ''' <summary>
+    ''' Модальное окно программы (не MessageBox): нажать его кнопку, когда оно откроется и Когда() истинно
+    ''' (но не позже 10 с, чтобы сломанная задача не повесила прогон).
+    ''' </summary>
     Friend Shared Sub Нажать_в_окне(Of T As Form)(Кнопка As Func(Of T, Button), Optional Когда As Func(Of Boolean) = Nothing)
+        Dim Срок = Date.Now.AddSeconds(10)
         НаUI(Sub()
                  Dim Т As New Timer With {.Interval = 100}
                  AddHandler Т.Tick, Sub()
                                         Dim Окно = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
-                                        If Окно Is Nothing OrElse (Когда IsNot Nothing AndAlso Not Когда()) Then Exit Sub
+                                        If Окно Is Nothing OrElse (Когда IsNot Nothing AndAlso Date.Now < Срок AndAlso Not Когда()) Then Exit Sub
                                         Т.Stop() : Т.Dispose() : Кнопка(Окно).PerformClick()
                                     End Sub
                  Т.Start()
