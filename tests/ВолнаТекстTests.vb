@@ -52,6 +52,8 @@ Public Class ВолнаТекстTests
         Загрузить(Имя, "Назв=ЗВ 01", "Tag=Звук••••a.wav•50•0•2•6", "TT=24", "LL=104", "••••••••••••••••")
         Dim П = НаUI(Function() ФормА.PANELL.Controls.OfType(Of ЗВ_form).Single())
         Assert.True(Перерисовка(Sub() П.PB_Mouse_клик(New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))))
+        ' Щелчок запустил и Обнов_маркеры_тмр (через 600 мс маркер из файла): дождаться его
+        Assert.True(Ждать(Function() Not ФормА.Обнов_маркеры_тмр.Enabled))
         Return П
     End Function
 
