@@ -9,8 +9,9 @@ Partial Public Class ФормА
 
 
     ''' <summary>
-    ''' Runs on a pool thread. Each UI change goes through Invoke, which blocks until the UI thread
-    ''' has applied it. Top-level panels come first, then panels inside text panels.
+    ''' Runs on a pool thread. Each UI change, the drawing on each button included, goes through
+    ''' Invoke, which blocks until the UI thread has applied it. Top-level panels come first, then
+    ''' panels inside text panels.
     ''' </summary>
     Private Sub Отрисовать_ЗВ_волну_на_КН_всех_ЗВ_панелей_в_отд_потоке()
         ' Дабы не тормозить программу - рисуем при возникновении нужды каждую волну в отдельности на своей кнопке
@@ -22,7 +23,7 @@ Partial Public Class ФормА
 
             Me.Invoke(Sub() В_Tablo_CENTR("    " & vbCr & "Попытка отрисовки звуковой волны на кнопке" & vbCr & "Поиск звука по кнопке...", "Нейтр"))
 
-            Отрисовать_ЗВ_волну_на_кнопке_КН(ППзвук, КН, True)
+            Me.Invoke(Sub() Отрисовать_ЗВ_волну_на_кнопке_КН(ППзвук, КН, True)) ' кнопку и общий waveBmp_КН трогает только поток формы
 
         Next ' ЗВ_форма
 
@@ -35,7 +36,7 @@ Partial Public Class ФормА
 
                 Me.Invoke(Sub() В_Tablo_CENTR("    " & vbCr & "Попытка отрисовки звуковой волны на кнопке" & vbCr & "Поиск звука по кнопке...", "Нейтр"))
 
-                Отрисовать_ЗВ_волну_на_кнопке_КН(ППзвук, КН, True)
+                Me.Invoke(Sub() Отрисовать_ЗВ_волну_на_кнопке_КН(ППзвук, КН, True))
 
 
             Next ' ЗВ_форма в  TXT_панели
@@ -226,7 +227,7 @@ Partial Public Class ФормА
     ''' </summary>
     Public Sub дорисовка()
         For Each ЗВ_форма In Получить_список_всех_ЗВ_form()
-            Отрисовать_ЗВ_волну_на_кнопке_КН(ЗВ_форма.ППзвук, ЗВ_форма.КН, False)
+            Me.Invoke(Sub() Отрисовать_ЗВ_волну_на_кнопке_КН(ЗВ_форма.ППзвук, ЗВ_форма.КН, False))
         Next
         If Me.IsHandleCreated Then Me.BeginInvoke(New Action(AddressOf ВЫВЕСТИ_Tablo_CENTR_В_ФОНОВЫЙ_ПОТОК))
     End Sub
