@@ -11,14 +11,7 @@ Module FF
     ''' Длительность звукового файла в целых секундах (0, если файла нет или он не читается).
     ''' </summary>
     Public Function Длитть_0000_в_сек(Файл As String) As Long
-        If Not IO.File.Exists(Файл) Then Return 0
-        Try
-            Using Чтец As New AudioFileReader(Файл)
-                Return CLng(Чтец.TotalTime.TotalSeconds)
-            End Using
-        Catch
-            Return 0
-        End Try
+        Return If(Секунд_в_файле(Файл), 0)
     End Function
 
     ''' <summary>
@@ -26,13 +19,22 @@ Module FF
     ''' </summary>
     Public Function Длитть_00_00(Файл As String) As String
         If Not IO.File.Exists(Файл) Then Return "НЕ СУЩ"
+        Dim Секунд As Long? = Секунд_в_файле(Файл)
+        If Секунд Is Nothing Then Return ""
+        Return (Секунд.Value \ 60).ToString("D2") & ":" & (Секунд.Value Mod 60).ToString("D2")
+    End Function
+
+    ''' <summary>
+    ''' Целые секунды звукового файла; Nothing, если файла нет или он не читается.
+    ''' </summary>
+    Private Function Секунд_в_файле(Файл As String) As Long?
+        If Not IO.File.Exists(Файл) Then Return Nothing
         Try
             Using Чтец As New AudioFileReader(Файл)
-                Dim Секунд As Long = CLng(Чтец.TotalTime.TotalSeconds)
-                Return (Секунд \ 60).ToString("D2") & ":" & (Секунд Mod 60).ToString("D2")
+                Return CLng(Чтец.TotalTime.TotalSeconds)
             End Using
         Catch
-            Return ""
+            Return Nothing
         End Try
     End Function
 
