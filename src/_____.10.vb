@@ -280,7 +280,7 @@ Partial Public Class ФормА
     ''' <summary>
     ''' Проверка лицензии: True только для зарегистрированной копии (ключ совпал с этим компьютером).
     ''' </summary>
-    Private Function ППД() As Boolean
+    Friend Function ППД() As Boolean
         Форвайтон.Проф_в_НТФР()
         Return Форвайтон.РЕ = "++++"
     End Function

@@ -483,8 +483,7 @@ Partial Public Class Настр
 
     ' Таймеры лицензии: та же проверка, что у таймеров ФормА (ППД)
     Private Sub SD_тк(sender As Object, e As EventArgs) Handles SD.Tick, ТCТ_ic_сс.Tick, СT_н_т.Tick
-        Форвайтон.Проф_в_НТФР()
-        If Форвайтон.РЕ = "++++" Then
+        If ФормА.ППД() Then
             CType(sender, Timer).Stop()
             Exit Sub
         End If
