@@ -270,6 +270,9 @@ Partial Public Class ФормА
                 If Мелк_Полный_путь_исп = "" = False Then Список_исп_эл_форм.Add(Мелк_Полный_путь_исп)
             Next
         Next
+        ' Paths are compared in full form, so "\" and "/" match (Mono's GetFiles joins the name
+        ' with "/").
+        Список_исп_эл_форм = Список_исп_эл_форм.ConvertAll(Function(п) Path.GetFullPath(п))
 
         ' Only files directly in the folder are checked. Subfolders are not searched, and a
         ' missing folder is skipped without an error.
@@ -277,10 +280,9 @@ Partial Public Class ФормА
             Список_имеющихся_файлов = Directory.GetFiles(Папка_карт_исход_спектакля)
             For НомПутьИмяФайл = 0 To Список_имеющихся_файлов.Count - 1
                 Try
-                    ' Both paths go through GetFullPath, so "\" and "/" match (Mono's GetFiles joins
-                    ' the name with "/"). The comparison is ordinal, so a Tag path that differs from
-                    ' the file in letter case counts as unused and is removed.
-                    If Not Список_исп_эл_форм.Exists(Function(п) String.Equals(Path.GetFullPath(п), Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл)))) Then
+                    ' List.Contains compares exact strings and ignores Option Compare Text. A Tag
+                    ' path that differs from the file in letter case counts as unused and is removed.
+                    If Список_исп_эл_форм.Contains(Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл))) = False Then
                         ' This checkbox alone decides between deleting and moving.
                         If Настр.Удалять_безвозвратно_тчк.Checked = True Then
                             File.Delete(Список_имеющихся_файлов(НомПутьИмяФайл))
@@ -320,7 +322,7 @@ Partial Public Class ФормА
             Список_имеющихся_файлов = Directory.GetFiles(Папка_звуки_исход_спектакля)
             For НомПутьИмяФайл = 0 To Список_имеющихся_файлов.Count - 1
                 Try
-                    If Not Список_исп_эл_форм.Exists(Function(п) String.Equals(Path.GetFullPath(п), Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл)))) Then
+                    If Список_исп_эл_форм.Contains(Path.GetFullPath(Список_имеющихся_файлов(НомПутьИмяФайл))) = False Then
                         If Настр.Удалять_безвозвратно_тчк.Checked = True Then
                             File.Delete(Список_имеющихся_файлов(НомПутьИмяФайл))
                             Удалено_звуков += 1
